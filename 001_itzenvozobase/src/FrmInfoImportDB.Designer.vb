@@ -73,7 +73,7 @@ Partial Class FrmInfoImportDB
         Me.Controls.Add(Me.LinkLabel1)
         Me.Controls.Add(Me.RtxtImport)
         Me.Controls.Add(Me.BtnOk)
-        Me.Icon = Global.Pan.My.Resources.Resources.pan
+        Me.Icon = Global.it.zenvozo.base.My.Resources.Resources.pan
         Me.Name = "FrmInfoImportDB"
         Me.Text = "Info importazione banche dati"
         Me.ResumeLayout(False)
