@@ -61,6 +61,25 @@ Public Module ZenvozoUtil
         Next
     End Sub
 
+    ''' <summary>Lettera della colonna Excel n (1 = A, 27 = AA).</summary>
+    Public Function ColonnaLettera(n As Integer) As String
+        Dim s As String = ""
+        While n > 0
+            s = ChrW(AscW("A"c) + (n - 1) Mod 26) & s
+            n = (n - 1) \ 26
+        End While
+        Return s
+    End Function
+
+    ''' <summary>Numero della colonna Excel dalle lettere (A = 1); 0 se il testo è vuoto.</summary>
+    Public Function LetteraColonna(s As String) As Integer
+        Dim n As Integer = 0
+        For Each c As Char In s.Trim.ToUpper
+            n = n * 26 + AscW(c) - AscW("A"c) + 1
+        Next
+        Return n
+    End Function
+
     Public Function Mese(m As Integer) As String
         If m < 1 OrElse m > 12 Then Return ""
         Return nomiMesi(m)
