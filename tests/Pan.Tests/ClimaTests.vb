@@ -1,0 +1,92 @@
+Imports it.zenvozo.base
+
+''' <summary>Clima mensile di prova (medie di Milano), località utente senza archivio.</summary>
+Friend Class ClimaProva
+    Inherits ClsClima
+    Sub New()
+        IndNorma = -1 : LatGr = 45 : LongGr = 9
+        Dim t = {1.7, 4.2, 9.2, 14, 17.9, 22.5, 25.1, 24.1, 20.4, 14, 7.9, 3.1}
+        Dim p = {590, 660, 840, 1150, 1460, 1880, 2170, 2100, 1770, 1290, 920, 660}
+        For m = 1 To 12 : mTe(m) = t(m - 1) : mPress(m) = p(m - 1) : mVv(m) = 1.3 : mIrr(m, 0) = 3 : Next
+    End Sub
+End Class
+
+Public Class ClimaTests
+    <Theory>
+    <InlineData(0, 610.5)>
+    <InlineData(10, 1228)>
+    <InlineData(20, 2337)>
+    Public Sub PressioneDiSaturazione(t As Double, p As Double)
+        Assert.InRange(PressSat(t), p - 1, p + 1)
+    End Sub
+
+    <Fact>
+    Public Sub ZonaEStagione()
+        Dim c As New ClimaProva
+        Assert.Equal("E", c.Zc) : Assert.Equal(183, c.Drisc) : Assert.Equal(15, c.Risc(4)) : Assert.Equal(0, c.Risc(6))
+    End Sub
+
+    ''' <summary>Classe 3, gennaio: Δp = 1,10·810·18,3/20 = 815 Pa, θsi,min = 15,47 °C, fRsi = 0,752 → R ≥ 0,25/(1 − 0,752).</summary>
+    <Fact>
+    Public Sub MeseCriticoEFrsi()
+        Dim cs As New ClsCondSup(New ClimaProva)
+        Assert.Equal(1, cs.IndMese80)
+        Assert.InRange(cs.FrsiMax80, 0.751, 0.754)
+        Assert.InRange(cs.ResMin80, 1.005, 1.015)
+    End Sub
+
+    <Fact>
+    Public Sub TreRegoleDelVapore()
+        Dim cs As New ClsCondSup(New ClimaProva)
+        Assert.InRange(cs.Pi(1), 1404, 1406)
+        cs.TipoCalcSup = 1 : cs.PhiI = 50
+        Assert.InRange(cs.Pi(1), 1167, 1170)
+        cs.TipoCalcSup = 2 : cs.G = 0.4 : cs.RicAria = 0.5 : cs.Vol = 100
+        Assert.InRange(cs.Pi(1), 1638, 1640)
+    End Sub
+
+    <Fact>
+    Public Sub AnnoOrarioDalleMedieMensili()
+        Dim pr As New ClsProg With {.Clima = New ClimaProva}
+        pr.ApriClima(True)
+        Dim co = DirectCast(pr.Clima, ClsClimaOra)
+        Assert.Equal(8761, co.TeOra.Length)
+        Assert.InRange(co.TeOra.Skip(1).Take(744).Average, 1.69, 1.71)
+        Assert.InRange(Enumerable.Range(1, 744).Sum(Function(h) co.RadOra(h)) / 31000, 2.99, 3.01)
+    End Sub
+End Class
+
+''' <summary>Archivi climatici costruiti con sqlite3 dagli script DB e letti con lo stand-in OleDb.</summary>
+Public Class ArchivioClimaTests
+    Public Sub New()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "climaTest" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(dir, "DB"))
+        For Each f In {"clima", "climaUte"}
+            Dim sql = IO.Path.Combine(AppContext.BaseDirectory, "DB", f & ".sql")
+            Process.Start(New ProcessStartInfo("sh", $"-c ""sqlite3 '{dir}/DB/{f}.mdb' < '{sql}'""") With {.UseShellExecute = False}).WaitForExit()
+        Next
+        ZenvozoIO.percorsoAppl = dir : ZenvozoIO.percorsoDb = IO.Path.Combine(dir, "ute")
+    End Sub
+
+    <Fact>
+    Public Sub ClimaMensileDiUnComune()
+        Dim c As New ClsClima With {.IndNorma = 0}
+        c.ID = 10
+        Assert.Equal("Milano", c.Comune) : Assert.Equal("E", c.Zc) : Assert.Equal(1.7, c.Te(1), 3) : Assert.Equal(590, c.Press(1), 3)
+    End Sub
+
+    <Fact>
+    Public Sub ImportaFoglioERilegge()
+        Dim dt As New DataTable
+        For k = 1 To 3 : dt.Columns.Add(ChrW(64 + k)) : Next
+        dt.Rows.Add("T", "P", "UR")
+        For m = 1 To 12 : dt.Rows.Add((m * 2).ToString, "800", "70") : Next
+        Dim d(17) As (selez As Boolean, col As Integer)
+        d(0) = (True, 1) : d(13) = (True, 2) : d(14) = (True, 3)
+        Dim c As New ClsClima With {.IndNorma = -1, .Comune = "Prova Excel"}
+        c.Importa(dt, 2, d, Nothing, Nothing)
+        Dim l As New ClsClima With {.IndNorma = -1}
+        l.ID = c.ID
+        Assert.Equal("Prova Excel", l.Comune) : Assert.Equal(6, l.Te(3), 3) : Assert.Equal(800, l.Press(3), 3)
+    End Sub
+End Class
