@@ -270,75 +270,15 @@ Public Class ClsPareteTotale
 #End Region
 #Region "calcoli"
     Public Sub CalcTot()
-        Dim mC As ClsMateriale
-        Dim ii As Integer
-        Dim resS, resSest As Double
-        ' resS and resSest accumulate the resistance of the layers before the current one,
-        ' starting from the Rse-side surface.
-        resS = mRse
-        resSest = mRseEst
-        mRes = mRse + mRsi
-        mResEst = mRseEst + mRsiEst
-        mSpess = 0
-        mMassaSupInt = 0
-        mBvent = 0
-        mCap = 0
-        For jj As Integer = 1 To materiali.Count
-            mC = materiali(jj - 1)
-            mRes = mRes + mC.Res
-            ' Example: c 1000, rho 1800, thickness 0.3 gives 540.
-            mCap = mCap + 0.001 * mC.C * mC.Rho * mC.Spess  'capacità termica areica
-            If mC.cat = "INA" Or mC.cat = "LZR" Then
-                ' The reclassification is written back to the layer. Below 500 it becomes
-                ' unventilated, above 1500 strongly ventilated, and it stays weakly ventilated in
-                ' between.
-                If mC.Vent = 1 Then 'usato per debolmente ventilata
-                    If mC.areaVent < 500 Then mC.Vent = 0
-                    If mC.areaVent > 1500 Then mC.Vent = 2
-                End If
-                Select Case mC.Vent
-                    Case Is = 0
-                        mResEst = mResEst + mC.ResEst
-                    Case Is = 1
-                        If CalcIntDebVent(resS, resSest, mC) Then mBvent = jj
-                        ' When CalcIntDebVent returns True, resDebVent is a complete total, so it
-                        ' replaces mRes. Otherwise mC.Res was already added above, so only the
-                        ' difference is applied.
-                        If mBvent = jj Then
-                            mRes = mC.resDebVent
-                            mResEst = mC.resDebVent
-                        ElseIf mBvent < jj Then
-                            mRes = mRes + (mC.resDebVent - mC.Res)
-                            mResEst = mResEst + (mC.resDebVentEst - mC.ResEst)
-                        End If
-                    Case Is = 2
-                        ' A strongly ventilated cavity drops Rse and every earlier layer. The
-                        ' cavity's own resistance then stands in for the outer surface in what
-                        ' follows.
-                        mBvent = jj
-                        mRes = mRsi + mC.Res
-                        mResEst = mRsiEst + mC.ResEst
-                        resS = mC.Res
-                        resSest = mC.ResEst
-                End Select
-            Else
-                mResEst = mResEst + mC.Res
-            End If
-            ' The layer that set mBvent is not added to resS again, because resS was already reset
-            ' to it.
-            If mBvent < jj Then
-                resS = resS + mC.Res
-                If mC.cat = "INA" Or mC.cat = "LZR" Then
-                    resSest = resSest + mC.ResEst
-                Else
-                    resSest = resSest + mC.Res
-                End If
-            End If
-            mSpess = mSpess + mC.Spess
-            If mC.cat <> "INT" And mC.cat <> "VPT" Then
-                mMassaSupInt = mMassaSupInt + mC.MassaSup
-            End If
-        Next
+        ' Calcolo stazionario comune con ClsPareteTermica (CalcoliParete.Resistenze).
+        Dim r = CalcoliParete.Resistenze(materiali, condSup.Orient, mRsi, mRse, mRsiEst, mRseEst)
+        mRes = r.Res
+        mResEst = r.ResEst
+        mSpess = r.Spess
+        mMassaSupInt = r.MassaSupInt
+        mBvent = r.Bvent
+        mCap = r.Cap
+        mSpessFuoriInterc = r.SpessFuoriInterc
         If mRes = 0 Then
             mU = 0
         Else
@@ -352,12 +292,6 @@ Public Class ClsPareteTotale
         Else
             mUest = 1 / mResEst
         End If
-        mSpessFuoriInterc = 0
-        ' mBvent is 1-based, so this sum includes the cavity layer itself. It is 0 when there is
-        ' no ventilated cavity.
-        For ii = 0 To mBvent - 1 'spessore della parete escluse le intercapedini debolmente ventilate a partire dall'interno esterne
-            mSpessFuoriInterc = mSpessFuoriInterc + materiali.Item(ii).Spess
-        Next
         If condSup.BsupE = 2 Or condSup.BsupE = 3 Then
             AggControterra()
         End If
@@ -383,36 +317,6 @@ Public Class ClsPareteTotale
             condSup.controTerra.PavSosp.U = mU
         End If
     End Sub
-    Private Function CalcIntDebVent(resS As Double, resSest As Double, ByRef mat As ClsMateriale) As Boolean
-        Dim res As Double
-        Dim ris As Boolean = False
-        Dim rin, ruo As Double
-        rin = mat.ResInterc(10, condSup.Orient, 0)
-        ruo = mat.ResInterc(10, condSup.Orient, 2)
-        ' With w0 = (1500-a)/1000 and w1 = (a-500)/1000, resS plus the result equals w0×(resS+rin)
-        ' + w1×ruo, which interpolates between the unventilated and ventilated cases. Example: a
-        ' 1000, resS 0.5, rin 0.18, ruo 0.1 gives -0.11. That is negative, so the full total 0.39
-        ' is used instead.
-        res = resS * ((1500 - mat.areaVent) / 1000 - 1) + rin * (1500 - mat.areaVent) / 1000 + ruo * (mat.areaVent - 500) / 1000
-        If res < 0 Then 'più di due intercapedini di seguito deboli ventilate
-            res = resS * (1500 - mat.areaVent) / 1000 + rin * (1500 - mat.areaVent) / 1000 + ruo * (mat.areaVent - 500) / 1000
-            ris = True
-        End If
-        mat.resDebVent = res
-        Dim ind As Integer = condSup.Orient
-        ' Orientations below 1 are remapped for the second table: 0 becomes -1, -1 becomes 0, and
-        ' -2 becomes 1.
-        If ind < 1 Then ind = -1 - condSup.Orient
-        rin = mat.ResInterc(27, ind, 0)
-        ruo = mat.ResInterc(27, ind, 2)
-        res = resSest * ((1500 - mat.areaVent) / 1000 - 1) + rin * (1500 - mat.areaVent) / 1000 + ruo * (mat.areaVent - 500) / 1000
-        ' Only the first pass sets the return value; a negative result here does not.
-        If res < 0 Then 'più di due intercapedini di seguito deboli ventilate
-            res = resSest * (1500 - mat.areaVent) / 1000 + rin * (1500 - mat.areaVent) / 1000 + ruo * (mat.areaVent - 500) / 1000
-        End If
-        mat.resDebVentEst = res
-        Return ris
-    End Function
     Private mRes, mU, mSpess As Double, mSpessFuoriInterc As Double
     Private mLungh As Double = 1
     Public ReadOnly Property SpessFuoriInterc As Double
@@ -580,36 +484,9 @@ Public Class ClsPareteTotale
         End Get
     End Property
     Private Sub CalcRs()
-        Select Case condSup.Orient
-            Case Is = 0
-                mRsi = 0.1
-                mRsiEst = 0.161
-            Case Is = -1
-                mRsi = 0.17
-                mRsiEst = 0.095
-            Case Is = -2
-                mRsi = 0.1
-                mRsiEst = 0.161
-                mRse = 0.17
-                mRseEst = 0.095
-            Case Else
-                mRsi = 0.13
-                mRsiEst = 0.125
-        End Select
-        ' Orientation -2 fixes both surface pairs itself. For other orientations, BsupE 0, 1 and 3
-        ' copy the inner values to the outer side, 2 and 4 use the outdoor values, and any other
-        ' BsupE leaves Rse unchanged. Values set through Rsi or Rse are lost whenever Orient or
-        ' BsupE changes.
-        If condSup.Orient > -2 Then
-            Select Case condSup.BsupE
-                Case Is = 0, 1, 3
-                    mRse = mRsi
-                    mRseEst = mRsiEst
-                Case Is = 2, 4
-                    mRse = 0.04
-                    mRseEst = 0.074
-            End Select
-        End If
+        ' BsupE 0, 1 e 3: lato esterno come l'interno; 2 e 4: aria esterna o terreno; altri: Rse invariata.
+        Dim bEst As Integer = If(condSup.BsupE <= 1 Or condSup.BsupE = 3, 0, If(condSup.BsupE = 2 Or condSup.BsupE = 4, 1, -1))
+        CalcoliParete.CalcRs(condSup.Orient, bEst, mRsi, mRsiEst, mRse, mRseEst)
         If materiali.Count > 0 Then
             CalcTot()
         End If
@@ -630,140 +507,12 @@ Public Class ClsPareteTotale
     Private mChiInt, mChiEst As Double
     Private mfEst, mPhiEst As Double
     Public Sub CalcF()
-        Dim ii As Integer
-        Dim matr As New ClsMatrCompl
-        Dim matr1 As New ClsMatrCompl
-        Dim comp As New ClsCompl(0, 0)
-        Dim mC As ClsMateriale
-        ' With no conductance, every periodic result is zeroed, and the exterior-variant fields
-        ' are zeroed as well.
-        If mU = 0 Then
-            mYie = 0
-            mYieEst = 0
-            mYii = 0
-            mYiiEst = 0
-            mYee = 0
-            mYeeEst = 0
-            mf = 0
-            mfEst = 0
-            mPhi = 0
-            mPhiEst = 0
-            mChiEst = 0
-            mChiEstEst = 0
-            mChiInt = 0
-            mChiIntEst = 0
-            Exit Sub
-        End If
-        ' The chain is Rse-surface × layer 0 × … × last layer × Rsi-surface, built by multiplying
-        ' on the left from the last layer backwards. Reversing the order changes the result.
-        matr1.Z11.Re = 1
-        matr1.Z11.Im = 0
-        matr1.Z12.Re = -mRsi
-        matr1.Z12.Im = 0
-        matr1.Z21.Re = 0
-        matr1.Z21.Im = 0
-        matr1.Z22.Re = 1
-        matr1.Z22.Im = 0
-        ii = Me.materiali.Count
-        Do While ii >= 1
-            mC = Me.materiali(ii - 1)
-            matr = mC.Matr.Clone
-            matr1 = ZenvozoUtil.ProdMat(matr, matr1)
-            ii = ii - 1
-        Loop
-        matr.Z11.Re = 1
-        matr.Z11.Im = 0
-        matr.Z12.Re = -mRse
-        matr.Z12.Im = 0
-        matr.Z21.Re = 0
-        matr.Z21.Im = 0
-        matr.Z22.Re = 1
-        matr.Z22.Im = 0
-        matr1 = ZenvozoUtil.ProdMat(matr, matr1)
-        If matr1.Z12.Modulo = 0 Then
-            mYii = 0
-            mYee = 0
-            mChiInt = 0
-            mChiEst = 0
-            mYie = 0
-            mf = 0
-            mPhi = 0
-        Else
-            mYii = matr1.Z11.Modulo / matr1.Z12.Modulo
-            mYee = matr1.Z22.Modulo / matr1.Z12.Modulo
-            comp.Re = matr1.Z11.Re - 1
-            comp.Im = matr1.Z11.Im
-            ' 8 × Atan(1) is 2π.
-            mChiInt = 86.4 * comp.Modulo / matr1.Z12.Modulo / (8 * System.Math.Atan(1))
-            comp.Re = matr1.Z22.Re - 1
-            comp.Im = matr1.Z22.Im
-            mChiEst = 86.4 * comp.Modulo / matr1.Z12.Modulo / (8 * System.Math.Atan(1))
-            mYie = 1 / matr1.Z12.Modulo
-            ' Example: |Z12| 10 and U 0.5 give f = 0.2.
-            mf = 1 / (matr1.Z12.Modulo * mU)
-            ' Atan(1) is π/4, so this turns the phase angle into hours on a 24-hour cycle. The
-            ' next two lines move the value into the right quadrant. Example: an angle of -π/4
-            ' gives -3, and with Re > 0 that becomes 9.
-            mPhi = 3 * System.Math.Atan(matr1.Z12.Im / matr1.Z12.Re) / System.Math.Atan(1)
-            If matr1.Z12.Re > 0 Then mPhi = 12 + mPhi
-            If matr1.Z12.Re < 0 And matr1.Z12.Im > 0 Then mPhi = 24 + mPhi
-        End If
-        matr1.Z11.Re = 1
-        matr1.Z11.Im = 0
-        matr1.Z12.Re = -mRsiEst
-        matr1.Z12.Im = 0
-        matr1.Z21.Re = 0
-        matr1.Z21.Im = 0
-        matr1.Z22.Re = 1
-        matr1.Z22.Im = 0
-        ii = Me.materiali.Count
-        Do While ii >= 1
-            mC = Me.materiali(ii - 1)
-            ' The exterior variant uses MatrEst only for INA and LZR layers, matching the ResEst
-            ' choice in CalcTot.
-            If mC.cat = "INA" Or mC.cat = "LZR" Then
-                matr = mC.MatrEst.Clone
-            Else
-                matr = mC.Matr.Clone
-            End If
-
-            matr1 = ZenvozoUtil.ProdMat(matr, matr1)
-            ii = ii - 1
-        Loop
-        matr.Z11.Re = 1
-        matr.Z11.Im = 0
-        matr.Z12.Re = -mRseEst
-        matr.Z12.Im = 0
-        matr.Z21.Re = 0
-        matr.Z21.Im = 0
-        matr.Z22.Re = 1
-        matr.Z22.Im = 0
-        matr1 = ZenvozoUtil.ProdMat(matr, matr1)
-        If matr1.Z12.Modulo = 0 Then
-            mYiiEst = 0
-            mYeeEst = 0
-            mChiIntEst = 0
-            mChiEstEst = 0
-            mYieEst = 0
-            mfEst = 0
-            mPhiEst = 0
-            Exit Sub
-        End If
-
-        mYiiEst = matr1.Z11.Modulo / matr1.Z12.Modulo
-        mYeeEst = matr1.Z22.Modulo / matr1.Z12.Modulo
-        comp.Re = matr1.Z11.Re - 1
-        comp.Im = matr1.Z11.Im
-        mChiIntEst = 86.4 * comp.Modulo / matr1.Z12.Modulo / (8 * System.Math.Atan(1))
-        comp.Re = matr1.Z22.Re - 1
-        comp.Im = matr1.Z22.Im
-        mChiEstEst = 86.4 * comp.Modulo / matr1.Z12.Modulo / (8 * System.Math.Atan(1))
-        mYieEst = 1 / matr1.Z12.Modulo
-        ' This divides by mU, the same as f.
-        mfEst = 1 / (matr1.Z12.Modulo * mU)
-        mPhiEst = 3 * System.Math.Atan(matr1.Z12.Im / matr1.Z12.Re) / System.Math.Atan(1)
-        If matr1.Z12.Re > 0 Then mPhiEst = 12 + mPhiEst
-        If matr1.Z12.Re < 0 And matr1.Z12.Im > 0 Then mPhiEst = 24 + mPhiEst
+        ' Catena UNI EN ISO 13786 comune con ClsPareteTermica (ClsParInerz).
+        Dim p As New ClsParInerz
+        p.Calcola(materiali, mU, mRsi, mRse, mRsiEst, mRseEst)
+        mYie = p.Yie : mYieEst = p.YieEst : mf = p.Fa : mfEst = p.FaEst : mPhi = p.Phi : mPhiEst = p.PhiEst
+        mYii = p.Yii : mYiiEst = p.YiiEst : mYee = p.Yee : mYeeEst = p.YeeEst
+        mChiInt = p.ChiInt : mChiIntEst = p.ChiIntEst : mChiEst = p.ChiEst : mChiEstEst = p.ChiEstEst
     End Sub
     Public ReadOnly Property PhiEst As Double
         Get
