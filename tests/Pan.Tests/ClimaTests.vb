@@ -1,4 +1,5 @@
-Imports it.zenvozo.base
+' I test cambiano lo stato condiviso della libreria (percorsi, progetto corrente): uno alla volta.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>Clima mensile di prova (medie di Milano), località utente senza archivio.</summary>
 Friend Class ClimaProva
@@ -56,16 +57,12 @@ Public Class ClimaTests
     End Sub
 End Class
 
-''' <summary>Archivi climatici costruiti con sqlite3 dagli script DB e letti con lo stand-in OleDb.</summary>
+''' <summary>Archivi climatici costruiti dalla compilazione e letti con lo stand-in OleDb.</summary>
 Public Class ArchivioClimaTests
     Public Sub New()
-        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "climaTest" & Guid.NewGuid.ToString("N"))
-        IO.Directory.CreateDirectory(IO.Path.Combine(dir, "DB"))
-        For Each f In {"clima", "climaUte"}
-            Dim sql = IO.Path.Combine(AppContext.BaseDirectory, "DB", f & ".sql")
-            Process.Start(New ProcessStartInfo("sh", $"-c ""sqlite3 '{dir}/DB/{f}.mdb' < '{sql}'""") With {.UseShellExecute = False}).WaitForExit()
-        Next
-        ZenvozoIO.percorsoAppl = dir : ZenvozoIO.percorsoDb = IO.Path.Combine(dir, "ute")
+        ' Gli archivi costruiti dalla compilazione (Data.targets) stanno accanto ai test; l'archivio utente va in una cartella nuova.
+        ZenvozoIO.percorsoAppl = AppContext.BaseDirectory.TrimEnd("/"c, "\"c)
+        ZenvozoIO.percorsoDb = IO.Path.Combine(IO.Path.GetTempPath(), "climaTest" & Guid.NewGuid.ToString("N"))
     End Sub
 
     <Fact>

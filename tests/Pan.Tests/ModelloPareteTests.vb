@@ -1,5 +1,4 @@
 Imports System.Data.SQLite
-Imports it.zenvozo.base
 
 ''' <summary>Modello della parete: U (UNI EN ISO 6946), parametri dinamici (UNI EN ISO 13786), terreno (UNI EN ISO 13370), copia e archivio utente.</summary>
 Public Class ModelloPareteTests
