@@ -14,8 +14,8 @@ Public Class ClsGlaserOra
     '******************************************************************************
     Public ReadOnly Property Clima As ClsClimaOra
         Get
-            ' DirectCast throws if the base climate is not a ClsClimaOra.
-            Return DirectCast(MyBase.Clima, ClsClimaOra)
+            ' DirectCast throws if the wall's climate is not a ClsClimaOra.
+            Return DirectCast(Parete.Clima, ClsClimaOra)
         End Get
     End Property
 

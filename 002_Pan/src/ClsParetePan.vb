@@ -34,14 +34,25 @@ Public Class ClsParetePan
     Public BIso As Boolean
 
 
+    Private mClima As ClsClima
     Public Sub New()
+        Me.New(Prog.Clima)
+    End Sub
+    Public Sub New(cli As ClsClima)
+        mClima = cli
         CondSup = New ClsCondSup
         CondSup.controTerra.Muri.Add(New ClsElemTerra)
         ' The calculator kind is fixed here, from the climate at construction time. VapOra
-        ' converts mVap to ClsGlaserOra, so it only works on objects built while Prog.Clima was a
+        ' converts mVap to ClsGlaserOra, so it only works on objects built while the climate was a
         ' ClsClimaOra; otherwise the conversion throws InvalidCastException.
-        mVap = If(TypeOf Prog.Clima Is ClsClimaOra, New ClsGlaserOra(Me), New ClsGlaser(Me))
+        mVap = If(TypeOf Clima Is ClsClimaOra, New ClsGlaserOra(Me), New ClsGlaser(Me))
     End Sub
+    ''' <summary>The climate given at construction, else the project's.</summary>
+    Public ReadOnly Property Clima As ClsClima
+        Get
+            Return If(mClima, Prog.Clima)
+        End Get
+    End Property
     ''' <summary>
     ''' Copies this class's own state on top of the base copy. MyBase.CreaCopia must return a
     ''' ClsParetePan, or the conversion throws. bGrafMese, bSelGrafMese, indBagnato and bRel are not

@@ -160,5 +160,34 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+        '''<summary>
+        '''  Cerca una risorsa localizzata simile a System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property info() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("info", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Cerca una risorsa localizzata simile a System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property orient() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("orient", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Cerca una risorsa localizzata simile a System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property Relazione() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("Relazione", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace
