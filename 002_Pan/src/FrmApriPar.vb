@@ -21,6 +21,15 @@ Public Class FrmApriPar
     ''' Page size: at most this many build-ups are shown in grdPar at once.
     ''' </summary>
     Private nRec As Integer = 50
+    ''' <summary>Builds the structure each ticked row is read into, and hands each one on.</summary>
+    Public CallNewParete As Func(Of ClsPareteTermica) = Function() New ClsParetePan(Prog.Clima)
+    Public CallAddParete As Action(Of ClsPareteTermica) = Sub(par) FrmPareti.Aggiungi(par)
+    ''' <summary>The button that opens every ticked structure.</summary>
+    Public ReadOnly Property btnApriMany As Button
+        Get
+            Return btnApri
+        End Get
+    End Property
 
     Public Sub New()
         InitializeComponent()
@@ -213,16 +222,16 @@ Public Class FrmApriPar
             For Each rw As DataGridViewRow In grdPar.Rows.OfType(Of DataGridViewRow)().Where(Function(x) CBool(x.Cells("colChk").Value))
                 ID = rw.HeaderCell.Value
                 ' A fresh instance is created for each row before loading.
-                d = New ClsParetePan(Prog.Clima)
+                d = CallNewParete()
                 d.Apri(ZenvozoIO.conn, "pareti11552", "paretiMat", 0, ID, "")
-                FrmPareti.Aggiungi(d.Clone)
+                CallAddParete(d.Clone)
             Next
         Else
             For Each rw As DataGridViewRow In grdPar.Rows.OfType(Of DataGridViewRow)().Where(Function(x) CBool(x.Cells("colChk").Value))
                 ID = rw.HeaderCell.Value
-                d = New ClsParetePan(Prog.Clima)
+                d = CallNewParete()
                 d.Apri(ZenvozoIO.connUte, "pareti", "paretiMat", 0, ID, "")
-                FrmPareti.Aggiungi(d.Clone)
+                CallAddParete(d.Clone)
             Next
         End If
 

@@ -65,7 +65,7 @@ Module modIO
             Exit Function
         End Try
         Using connTempPan As New OleDbConnection(StringaConn(TipoConn.OLE, sTempFile, ""))
-            Await Prog.Salva(connTempPan)
+            Await Prog.SalvaAsync(connTempPan)
         End Using
         Try
             ' The finished temp file overwrites the chosen file.
@@ -102,11 +102,11 @@ Module modIO
             ' Access.
             If sPrimaRiga.StartsWith("SQLite") Then
                 Using connTempPan As New SQLiteConnection(StringaConn(TipoConn.SQLite, sFile, ""))
-                    Prog = DirectCast(Await Prog.Apri(connTempPan), ClsProgPan)
+                    Prog = DirectCast(Await Prog.ApriAsync(connTempPan), ClsProgPan)
                 End Using
             Else
                 Using connTempPan As New OleDbConnection(StringaConn(TipoConn.OLE, sFile, ""))
-                    Prog = DirectCast(Await Prog.Apri(connTempPan), ClsProgPan)
+                    Prog = DirectCast(Await Prog.ApriAsync(connTempPan), ClsProgPan)
                 End Using
             End If
         Catch ex As Exception
