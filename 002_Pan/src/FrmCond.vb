@@ -42,7 +42,7 @@ Public Class FrmCond
 	End Sub
 
 	Private Sub CmdLimiti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInfoLimiti.Click
-		FrmInfoVAP.ShowDialog()
+		FrmInfoFAQ.ShowDialog()
 	End Sub
 	Private Sub FrmCond_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 		' Runs on every activation, so parete must be set before the form is shown.
