@@ -150,6 +150,18 @@ Public Class ClsClima
         End Get
     End Property
 
+    ''' <summary>Modifica dalla griglia UcClima del mese m: colonna 0 Te [°C], 1 pressione [Pa], 2 UR [%], 3..11 irradiazione [kWh/m² al giorno].</summary>
+    Friend Sub ImpostaMese(m As Integer, col As Integer, v As Double)
+        Select Case col
+            Case 0 : mTe(m) = v - DeltaT
+            Case 1 : mPress(m) = v
+            Case 2 : mPress(m) = v / 100 * PressSat(Te(m))
+            Case Else : mIrr(m, col - 3) = v
+        End Select
+        mUrel(m) = Urel(m)
+        Aggiorna()
+    End Sub
+
     ''' <summary>Riga mensile per la relazione: Urel in %, Irr come totale del mese [kWh/m²].</summary>
     Public Class DatiMese
         Public Te As Double, Press As Double, Urel As Double, Irr(8) As Double

@@ -66,20 +66,34 @@ Public Class ClsMatSost
         Return s * q / ValUnitDich
     End Function
 
-    ''' <summary>Riga della tabella matSost del materiale IDmat (moduli, indicatori e valori come testo).</summary>
+    ''' <summary>Righe del materiale IDmat nelle tabelle matSost (unità dichiarata, moduli e indicatori scelti) e matSostVal (valori).</summary>
     Friend Sub Salva(cnn As SQLiteConnection, tr As SQLiteTransaction, IDmat As Integer)
-        Dim val = String.Join(";", Enumerable.Range(0, Indicatori.Count).Select(
-                              Function(i) String.Join(" ", Enumerable.Range(0, Moduli.Count).Select(Function(m) Valori(i, m).ToString(Globalization.CultureInfo.InvariantCulture)))))
-        Using cmd As New SQLiteCommand("DELETE FROM matSost WHERE IDmat=@IDmat", cnn, tr)
+        Using cmd As New SQLiteCommand("DELETE FROM matSost WHERE IDmat=@IDmat AND nr=0", cnn, tr)
             cmd.Parameters.AddWithValue("@IDmat", IDmat)
             cmd.ExecuteNonQuery()
-            cmd.CommandText = "INSERT INTO matSost (IDmat, tipoUnitDich, valUnitDich, bModuli, bIndicatori, valori) VALUES (@IDmat, @tipo, @val, @bMod, @bInd, @valori)"
+            cmd.CommandText = "DELETE FROM matSostVal WHERE IDmat=@IDmat AND nr=0"
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "INSERT INTO matSost (IDmat, nr, tipoUnitDich, valUnitDich, bAgg, bModuli, bIndicatori) VALUES (@IDmat, 0, @tipo, @val, @bAgg, @bMod, @bInd)"
             cmd.Parameters.AddWithValue("@tipo", TipoUnitDich)
             cmd.Parameters.AddWithValue("@val", ValUnitDich)
+            cmd.Parameters.AddWithValue("@bAgg", If(Bagg, 1, 0))
             cmd.Parameters.AddWithValue("@bMod", String.Concat(Bmoduli))
             cmd.Parameters.AddWithValue("@bInd", String.Concat(Bindicatori))
-            cmd.Parameters.AddWithValue("@valori", val)
             cmd.ExecuteNonQuery()
+        End Using
+        ' Un valore per indicatore e modulo (indici come indicatoriLCA.ID e moduliLCA.ID); gli zeri non si scrivono.
+        Using cmd As New SQLiteCommand("INSERT INTO matSostVal (IDmat, nr, indicatore, modulo, valore) VALUES (@IDmat, 0, @ind, @mod, @v)", cnn, tr)
+            For i As Integer = 0 To Indicatori.Count - 1
+                For m As Integer = 0 To Moduli.Count - 1
+                    If Valori(i, m) = 0 Then Continue For
+                    cmd.Parameters.Clear()
+                    cmd.Parameters.AddWithValue("@IDmat", IDmat)
+                    cmd.Parameters.AddWithValue("@ind", i)
+                    cmd.Parameters.AddWithValue("@mod", m)
+                    cmd.Parameters.AddWithValue("@v", Valori(i, m))
+                    cmd.ExecuteNonQuery()
+                Next
+            Next
         End Using
     End Sub
 
