@@ -58,6 +58,12 @@ Public Class UcArchMat
             cboFiltro.Items.Add(r("testo"))
         Next
         cboFiltro.SelectedIndex = 0
+        grdMat.AutoGenerateColumns = False
+        For Each c In {("cat", "Cat."), ("descr", "Descrizione"), ("azienda", "Produttore"), ("spess", "s [m]"), ("lambda", "λ [W/mK]"),
+                       ("rho", "ρ [kg/m³]"), ("c", "c [J/kgK]"), ("mu", "μ [-]")}
+            grdMat.Columns.Add(New DataGridViewTextBoxColumn With {.Name = c.Item1, .DataPropertyName = c.Item1, .HeaderText = c.Item2,
+                                                                   .FillWeight = If(c.Item1 = "descr", 300, If(c.Item1 = "azienda", 120, 60))})
+        Next
         Carica()
     End Sub
 
@@ -92,10 +98,6 @@ Public Class UcArchMat
         End If
         bCarico = True
         grdMat.DataSource = dtMat
-        For Each c As DataGridViewColumn In grdMat.Columns
-            c.Visible = {"cat", "descr", "azienda", "spess", "lambda", "rho", "c", "mu"}.Contains(c.Name.ToLower)
-        Next
-        grdMat.Columns("descr").FillWeight = 300
         Filtra()
         bCarico = False
         btnElimina.Enabled = rbtUte.Checked

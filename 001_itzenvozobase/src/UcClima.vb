@@ -21,12 +21,13 @@ Public Class UcClima
             .SelectionMode = DataGridViewSelectionMode.CellSelect
             .BackgroundColor = Color.White
             .RowHeadersWidth = 100
-            .ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
+            .ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+            .ColumnHeadersHeight = 40
             .ColumnHeadersDefaultCellStyle.WrapMode = DataGridViewTriState.True
         End With
         Dim intest As New List(Of String) From {"Te [°C]", "Pv [Pa]", "UR [%]"}
         For k As Integer = 0 To 8
-            intest.Add("H " & Sorient(k).Item2 & " [kWh/m² g]")
+            intest.Add("H " & Sorient(k).Item2 & vbCrLf & "[kWh/m² g]")
         Next
         For i As Integer = 0 To 11
             Dim c As New DataGridViewTextBoxColumn With {.HeaderText = intest(i), .Width = 78, .ValueType = GetType(Double),
