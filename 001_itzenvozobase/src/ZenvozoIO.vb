@@ -41,6 +41,14 @@ Public Module ZenvozoIO
         Return $"Provider=Microsoft.ACE.OLEDB.12.0;Data Source={sFile};Jet OLEDB:Database Password={pwd};"
     End Function
 
+    ''' <summary>Carica in dsZenvozo la tabella "legenda" dell'archivio principale (simboli della relazione), ordinata per ID.</summary>
+    Public Sub ApriLegenda()
+        If dsZenvozo.Tables.Contains("legenda") Then dsZenvozo.Tables("legenda").Clear()
+        Using da As New OleDbDataAdapter("SELECT * FROM legenda ORDER BY ID", conn)
+            da.Fill(dsZenvozo, "legenda")
+        End Using
+    End Sub
+
     ''' <summary>
     ''' Apre l'archivio utente in percorsoDb, copiandovi il modello vuoto dell'installazione se manca.
     ''' </summary>
