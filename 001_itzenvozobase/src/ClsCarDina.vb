@@ -1,3 +1,4 @@
+Imports System.Windows.Forms.DataVisualization.Charting
 Imports System.Data.SQLite
 
 ''' <summary>Archivio delle caratteristiche igrotermiche: predefinito o dell'utente.</summary>
@@ -154,6 +155,67 @@ Public Class ClsCarDina
             LambdaMis.Y = tab("LambdaW").Select(Function(p) p.x).ToArray
             LambdaMis.Vy = tab("LambdaW").Select(Function(p) p.v).ToArray
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Tipi di materiale (UNI EN ISO 10456, prospetti 4 e 5): contenuto d'acqua a 23 °C con UR 50% e
+    ''' 80% (u in kg/kg, o ψ in m³/m³ se ψ), coefficiente fu (o fψ) e coefficiente di temperatura fT.
+    ''' L'ordine è quello dell'elenco dei materiali della maschera, a partire da 1.
+    ''' </summary>
+    Private Shared ReadOnly TipiMat As (psi As Boolean, w50 As Double, w80 As Double, fw As Double, ft As Double)() = {
+        (True, 0, 0, 4, 0.0046), (True, 0, 0, 4, 0.004), (True, 0, 0, 4, 0.0035),
+        (True, 0, 0, 4, 0.0056), (True, 0, 0, 4, 0.0036), (True, 0, 0, 4, 0.0033), (True, 0, 0, 4, 0.003),
+        (True, 0, 0, 2.5, 0.0043), (True, 0, 0, 2.5, 0.0039), (True, 0, 0, 2.5, 0.0035),
+        (True, 0, 0, 6, 0.0055), (True, 0, 0, 6, 0.0028), (True, 0, 0, 5, 0.0036), (True, 0, 0, 5, 0.004),
+        (False, 0, 0, 0, 0.0025), (False, 0.02, 0.03, 0.8, 0.0035), (False, 0.03, 0.05, 1.8, 0.0026),
+        (False, 0.008, 0.011, 6, 0.0036), (False, 0.11, 0.18, 0.5, 0.0045), (False, 0.11, 0.18, 0.5, 0.0037),
+        (True, 0.03, 0.05, 4, 0.0025), (True, 0.02, 0.04, 4, 0.002), (False, 0.013, 0.025, 2, 0.002),
+        (False, 0.005, 0.01, 3, 0.003), (False, 0.001, 0.002, 4, 0.002), (False, 0.01, 0.02, 2, 0.003)}
+    Private mTipo As Integer
+    ''' <summary>Tipo di materiale 1..26: imposta i valori del prospetto (0 = nessuno).</summary>
+    Public Property Tipo As Integer
+        Get
+            Return mTipo
+        End Get
+        Set(value As Integer)
+            mTipo = value
+            If value < 1 OrElse value > TipiMat.Length Then Exit Property
+            With TipiMat(value - 1)
+                TipoUM = If(.psi, CByte(2), CByte(1))
+                mW50 = .w50 : mW80 = .w80 : Fw = .fw : Ft = .ft
+            End With
+            UrRif = 0.5 : Wrif = mW50
+        End Set
+    End Property
+
+    ''' <summary>λ di progetto al variare della temperatura (-10..50 °C), all'UR di progetto.</summary>
+    Public Sub DisegnaTLam(chart As Chart)
+        Disegna(chart, "T [°C]", "λ [W/mK]", Enumerable.Range(-2, 13).Select(Function(k) (5.0 * k, LambdaProg(5.0 * k, UrProg))))
+    End Sub
+    ''' <summary>Curva di assorbimento: contenuto d'acqua al variare dell'UR (0..100%).</summary>
+    Public Sub DisegnaUrW(chart As Chart)
+        Disegna(chart, "UR [%]", UnitaW, Enumerable.Range(0, 21).Select(Function(k) (5.0 * k, W(k / 20))))
+    End Sub
+    ''' <summary>λ al variare del contenuto d'acqua (UR 0..100%), alla temperatura di progetto.</summary>
+    Public Sub DisegnaWLam(chart As Chart)
+        Disegna(chart, UnitaW, "λ [W/mK]", Enumerable.Range(0, 21).Select(Function(k) (W(k / 20), LambdaProg(Tprog, k / 20))))
+    End Sub
+    Private ReadOnly Property UnitaW As String
+        Get
+            Return If(TipoUM = 1, "W [kg/kg]", "W [m³/m³]")
+        End Get
+    End Property
+    Private Shared Sub Disegna(chart As Chart, titoloX As String, titoloY As String, punti As IEnumerable(Of (x As Double, y As Double)))
+        chart.Series.Clear()
+        chart.ChartAreas.Clear()
+        Dim area As New ChartArea
+        area.AxisX.Title = titoloX
+        area.AxisY.Title = titoloY
+        chart.ChartAreas.Add(area)
+        ZenvozoGraf.AddSerie(chart, "Serie", Color.Blue, titoloY, 2, ChartDashStyle.Solid)
+        For Each p In punti
+            chart.Series(0).Points.AddXY(p.x, p.y)
+        Next
     End Sub
 
     Public Function Clone() As ClsCarDina

@@ -64,7 +64,7 @@ Public Class ClsGiunto
 
     ''' <summary>Ponte numero ID della parete IDpar (x non usato).</summary>
     Public Sub Salva(cnn As OleDbConnection, ID As Integer, x As Integer, tabella As String, IDpar As Integer)
-        Using cmd = ClsPareteTermica.Comando(cnn, $"INSERT INTO {tabella} (ID, IDpar, descr, tipo, psi, bPosIso, lungh0, perc0) VALUES (@ID, @IDpar, @descr, @tipo, @psi, @bPosIso, @lungh0, @perc0)",
+        Using cmd = Comando(cnn, $"INSERT INTO {tabella} (ID, IDpar, descr, tipo, psi, bPosIso, lungh0, perc0) VALUES (@ID, @IDpar, @descr, @tipo, @psi, @bPosIso, @lungh0, @perc0)",
                                             ID, IDpar, If(Descr, ""), If(Tipo, ""), Psi, BposIso, Lungh0, Perc0)
             cmd.ExecuteNonQuery()
         End Using

@@ -143,7 +143,7 @@ Public Class ClsMateriale
             If t.Count > 1 OrElse cnn.State <> ConnectionState.Open Then Continue For
             If cnn Is ZenvozoIO.conn AndAlso bUte = 1 Then Continue For
             Try
-                Using cmd = ClsPareteTermica.Comando(cnn, "SELECT T, Cp, CpDec FROM cp WHERE IDcurva=@ID ORDER BY T", ID)
+                Using cmd = Comando(cnn, "SELECT T, Cp, CpDec FROM cp WHERE IDcurva=@ID ORDER BY T", ID)
                     Using DR = cmd.ExecuteReader
                         While DR.Read
                             t.Add({CDbl(DR(0)), CDbl(DR(1)), If(IsDBNull(DR(2)), CDbl(DR(1)), CDbl(DR(2)))})
@@ -188,7 +188,7 @@ Public Class ClsMateriale
 
     ''' <summary>Strato nr di una parete nella tabella degli strati (paretiMat).</summary>
     Friend Sub SalvaStrato(cnn As IDbConnection, tabella As String, IDpar As Integer, nr As Integer)
-        Using cmd = ClsPareteTermica.Comando(cnn, $"INSERT INTO {tabella} (IDpar, nr, ID, cat, descr, azienda, spess, rho, lambda, c, mu, res, epsEst, epsInt, rigDin, vent, areaVent, bUte) " &
+        Using cmd = Comando(cnn, $"INSERT INTO {tabella} (IDpar, nr, ID, cat, descr, azienda, spess, rho, lambda, c, mu, res, epsEst, epsInt, rigDin, vent, areaVent, bUte) " &
                 "VALUES (@IDpar, @nr, @ID, @cat, @descr, @azienda, @spess, @rho, @lambda, @c, @mu, @res, @epsEst, @epsInt, @rigDin, @vent, @areaVent, @bUte)",
                 IDpar, nr, ID, cat, Descr, azienda, Spess, Rho, Lambda, C, Mu, Res, epsEst, epsInt, rigDin, Vent, areaVent, bUte)
             cmd.ExecuteNonQuery()
@@ -206,11 +206,11 @@ Public Class ClsMateriale
                     ID = CInt(cmd.ExecuteScalar)
                 End Using
             End If
-            Using cmd = ClsPareteTermica.Comando(cnn, $"DELETE FROM {tabella} WHERE ID=@ID AND nr=0", ID)
+            Using cmd = Comando(cnn, $"DELETE FROM {tabella} WHERE ID=@ID AND nr=0", ID)
                 cmd.Transaction = tr
                 cmd.ExecuteNonQuery()
             End Using
-            Using cmd = ClsPareteTermica.Comando(cnn, $"INSERT INTO {tabella} (ID, nr, azienda, cat, descr, spess, rho, lambda, c, mu, rigDin, epsEst, epsInt) " &
+            Using cmd = Comando(cnn, $"INSERT INTO {tabella} (ID, nr, azienda, cat, descr, spess, rho, lambda, c, mu, rigDin, epsEst, epsInt) " &
                     "VALUES (@ID, 0, @azienda, @cat, @descr, @spess, @rho, @lambda, @c, @mu, @rigDin, @epsEst, @epsInt)",
                     ID, azienda, cat, Descr, Spess, Rho, Lambda, C, Mu, rigDin, epsEst, epsInt)
                 cmd.Transaction = tr

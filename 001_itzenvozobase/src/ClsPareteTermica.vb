@@ -117,6 +117,10 @@ Public Class ClsPareteTermica
         If materiali.Count > 0 Then CalcU()
     End Sub
 
+    ''' <summary>Ricalcola le resistenze da cui dipende la verifica superficiale (BmuffaSup, BcondSup).</summary>
+    Public Sub VerCondSup()
+        CalcU()
+    End Sub
     ''' <summary>Resistenza totale, U invernale ed estiva, spessore, massa e parametri dinamici.</summary>
     Public Overridable Sub CalcU()
         Dim r = CalcoliParete.Resistenze(materiali, mOrient, mRsi, mRse, mRsiEst, mRseEst)
@@ -299,18 +303,5 @@ Public Class ClsPareteTermica
         End Using
     End Sub
 
-    ''' <summary>Comando con parametri @p nell'ordine del testo (OleDb li lega per posizione).</summary>
-    Friend Shared Function Comando(cnn As IDbConnection, sql As String, ParamArray valori() As Object) As IDbCommand
-        Dim cmd = cnn.CreateCommand
-        cmd.CommandText = sql
-        Dim nomi = System.Text.RegularExpressions.Regex.Matches(sql, "@\w+")
-        For i = 0 To valori.Length - 1
-            Dim p = cmd.CreateParameter
-            p.ParameterName = nomi(i).Value
-            p.Value = If(valori(i), DBNull.Value)
-            cmd.Parameters.Add(p)
-        Next
-        Return cmd
-    End Function
 #End Region
 End Class

@@ -4,6 +4,8 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Public Module ZenvozoGraf
     Public colPan As Color = Color.FromArgb(215, 230, 245)
     Public applCol As New ClsColori
+    ''' <summary>Colore dei comandi che importano da file IRIS.</summary>
+    Public colIris As Color = Color.FromArgb(255, 220, 180)
     Private ReadOnly coloriCat As New Dictionary(Of String, Color) From {
         {"INA", Color.AliceBlue}, {"LZR", Color.LightCyan}, {"INT", Color.Wheat}, {"VPT", Color.DimGray},
         {"PCM", Color.Plum}}

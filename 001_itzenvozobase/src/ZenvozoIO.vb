@@ -62,4 +62,18 @@ Public Module ZenvozoIO
         connUte.ConnectionString = StringaConn(TipoConn.SQLite, sFile, "")
         connUte.Open()
     End Sub
+
+    ''' <summary>Comando con i valori passati, nell'ordine, ai segnaposto @nome del testo SQL.</summary>
+    Public Function Comando(cnn As IDbConnection, sql As String, ParamArray valori() As Object) As IDbCommand
+        Dim cmd = cnn.CreateCommand
+        cmd.CommandText = sql
+        Dim nomi = System.Text.RegularExpressions.Regex.Matches(sql, "@\w+")
+        For i = 0 To valori.Length - 1
+            Dim p = cmd.CreateParameter
+            p.ParameterName = nomi(i).Value
+            p.Value = If(valori(i), DBNull.Value)
+            cmd.Parameters.Add(p)
+        Next
+        Return cmd
+    End Function
 End Module

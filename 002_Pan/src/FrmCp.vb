@@ -354,6 +354,29 @@ Public Class FrmCp
         End If
     End Sub
 
+    ''' <summary>Writes the curve in the grid over the stored curve IDcurva of the chosen archive.</summary>
+    Private Sub BtnSalva_Click(sender As Object, e As EventArgs)
+        If cboPcm.SelectedIndex < 0 Then Exit Sub
+        AggiornaVettore()
+        Dim cnn As IDbConnection = If(bUte, CType(ZenvozoIO.connUte, IDbConnection), ZenvozoIO.conn)
+        Using tr = cnn.BeginTransaction
+            Using cmd = Comando(cnn, "DELETE FROM cp WHERE IDcurva=@IDcurva", IDcurva)
+                cmd.Transaction = tr
+                cmd.ExecuteNonQuery()
+            End Using
+            For Each v In calSpec
+                Using cmd = Comando(cnn, "INSERT INTO cp (IDcurva, T, Cp, CpDec) VALUES (@IDcurva, @T, @Cp, @CpDec)", IDcurva, v.T, v.Cp, v.CpDec)
+                    cmd.Transaction = tr
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+            tr.Commit()
+        End Using
+        AggiornaTabella()
+        Grafico()
+        MessageBox.Show("Curva salvata")
+    End Sub
+
     Private Sub BtnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
         Me.Close()
     End Sub

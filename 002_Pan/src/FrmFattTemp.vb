@@ -172,16 +172,16 @@ Public Class FrmFattTemp
         ' The second symbol shows only when BsupI is 0 and BsupE is 1.
         lblConfr2Rmin100.Visible = (parete.BsupI = 0 And parete.BsupE = 1)
 
-        ' b is 1 when bCond is not 2. The label takes the symbol from Key and the colour from
-        ' Value.
+        ' b is 1 when bCond is not 2. The label takes the symbol from Item1 and the colour from
+        ' Item2.
         b = Convert.ToByte(Not parete.bCond = 2) 'La condizione Rsi min per rischio condensazione supreriale è indipendente da orientamento nord
-        lblConfr1Rmin100.Text = SetComparisonResult(b).Key
-        lblConfr1Rmin100.ForeColor = SetComparisonResult(b).Value
+        lblConfr1Rmin100.Text = SetComparisonResult(b).Item1
+        lblConfr1Rmin100.ForeColor = SetComparisonResult(b).Item2
 
         ' b is 1 when BmuffaSup is 0.
         b = Convert.ToByte(parete.BmuffaSup = 0)
-        lblConfrRmin80.Text = SetComparisonResult(b).Key
-        lblConfrRmin80.ForeColor = SetComparisonResult(b).Value
+        lblConfrRmin80.Text = SetComparisonResult(b).Item1
+        lblConfrRmin80.ForeColor = SetComparisonResult(b).Item2
     End Sub
 
     Private Sub FrmFattTemp_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated

@@ -16,6 +16,15 @@ Public Class FrmImporta
             {"colori", New ComboAction("Rivestimenti esterni", {New Action(AddressOf CaricaCol), New Action(AddressOf ImportaCol)})}
                                                 }
 
+    ''' <summary>
+    ''' Import of items from another archive (the thermal bridges of an IRIS file): the prototype
+    ''' each row is read into, the command on the open file, and where each ticked item goes.
+    ''' </summary>
+    Public item As ClsInvolucro
+    Public cmd As IDbCommand
+    Public CallAddItem As Action(Of ClsInvolucro)
+    Private dtItem As DataTable
+
     Public Sub New()
 
         InitializeComponent()
@@ -30,6 +39,35 @@ Public Class FrmImporta
         BtnAnnulla.Enabled = False
         prgImporta.Value = 0
         chkSel.Checked = False
+        If item IsNot Nothing Then
+            cboImporta.Items.Add(New ComboAction("Ponti termici", {New Action(AddressOf CaricaItem), New Action(AddressOf ImportaItem)}))
+            cboImporta.Enabled = True
+            cboImporta.SelectedIndex = 0
+        End If
+    End Sub
+
+    Private Sub CaricaItem()
+        cmd.CommandText = "SELECT * FROM ponti ORDER BY ID"
+        dtItem = New DataTable
+        Using DR = cmd.ExecuteReader
+            dtItem.Load(DR)
+        End Using
+        For Each r As DataRow In dtItem.Rows
+            grdImp.Rows.Add(True, r("tipo").ToString, r("descr").ToString)
+        Next
+    End Sub
+
+    Private Sub ImportaItem()
+        Using DR = dtItem.CreateDataReader
+            For Each rw As DataGridViewRow In grdImp.Rows
+                DR.Read()
+                If Not CBool(rw.Cells(0).Value) Then Continue For
+                Dim el As ClsInvolucro = item.Clone
+                el.Apri(DR)
+                CallAddItem(el)
+            Next
+        End Using
+        Close()
     End Sub
 
     Private Sub BtnDB_Click(sender As Object, e As EventArgs) Handles btnDB.Click
@@ -365,7 +403,7 @@ Public Class FrmImporta
     End Sub
 
     Private Sub BtnInfo_Click(sender As Object, e As EventArgs) Handles BtnInfo.Click
-        FrmInfoImportDB.ShowDialog()
+        Call New FrmInfoImportDB().ShowDialog()
     End Sub
 
     Private Sub ChkSel_CheckedChanged(sender As Object, e As EventArgs) Handles chkSel.CheckedChanged

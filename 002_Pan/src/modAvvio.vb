@@ -6,7 +6,7 @@ Module modAvvio
     ''' Percorsi (cartella utente, archivio utente scelto in percorsoDb.txt), archivio principale e
     ''' archivio utente, legenda della relazione, progetto vuoto.
     ''' </summary>
-    Public Sub Inizializza(Optional cartellaUte As String = Nothing)
+    Public Sub PreparaAvvio(Optional cartellaUte As String = Nothing)
         percorsoUte = If(cartellaUte, Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "PAN8"))
         Directory.CreateDirectory(percorsoUte)
         Dim fileDb As String = percorsoUte & "\percorsoDb.txt"

@@ -7,7 +7,7 @@ Namespace My
         Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
             FrmSplash.Show()
             FrmSplash.Refresh()
-            modAvvio.Inizializza()
+            PreparaAvvio()
             Dim bAvvio As Boolean = False
             AvviaSoftware(VerifAttiv(True), Sub() bAvvio = True)
             e.Cancel = Not bAvvio
