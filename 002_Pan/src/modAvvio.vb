@@ -16,6 +16,7 @@ Module modAvvio
         conn.ConnectionString = StringaConn(TipoConn.OLE, percorsoAppl & "\DB\zenvozo.mdb", "")
         conn.Open()
         ApriConnUte()
+        ApriLegenda()
 
         Prog = New ClsProgPan
     End Sub

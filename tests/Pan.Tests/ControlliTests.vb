@@ -26,8 +26,8 @@ Public Class ControlliTests
             uc.grdIrr.Rows(1).Cells(0).Value = 6.5
             uc.grdIrr.Rows(1).Cells(2).Value = 50.0
         End Using
-        Assert.Equal(6.5, Prog.Clima.Te(2), 3)
-        Assert.Equal(0.5, Prog.Clima.Urel(2), 3)
+        Assert.Equal(6.5, ZenvozoIO.Prog.Clima.Te(2), 3)
+        Assert.Equal(0.5, ZenvozoIO.Prog.Clima.Urel(2), 3)
     End Sub
 
     <Fact>
@@ -63,8 +63,8 @@ Public Class ControlliTests
             grd.CurrentCell = riga.Cells("nome")
             f.Controls.OfType(Of Button).First(Function(b) b.Text = "Apri").PerformClick()
         End Using
-        Assert.Equal("Località di prova", Prog.Clima.Comune)
-        Assert.True(Prog.Clima.IndNorma < 0)
-        Assert.Equal(1.7, Prog.Clima.Te(1), 3)
+        Assert.Equal("Località di prova", ZenvozoIO.Prog.Clima.Comune)
+        Assert.True(ZenvozoIO.Prog.Clima.IndNorma < 0)
+        Assert.Equal(1.7, ZenvozoIO.Prog.Clima.Te(1), 3)
     End Sub
 End Class
