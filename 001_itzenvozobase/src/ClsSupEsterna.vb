@@ -28,18 +28,15 @@ Public Class ClsSupEsterna
         End Get
     End Property
 
-    ''' <summary>Colore ID della tabella (colori di un archivio aziendale).</summary>
-    Public Sub Apri(cnn As OleDbConnection, tabella As String, ID As Integer)
-        Using cmd As New OleDbCommand($"SELECT * FROM {tabella} WHERE ID=@ID", cnn)
-            cmd.Parameters.AddWithValue("@ID", ID)
-            Using DR = cmd.ExecuteReader
-                If Not DR.Read Then Exit Sub
-                azienda = DR("azienda").ToString : codice = DR("codice").ToString : nome = DR("nome").ToString
-                Colore = Color.FromArgb(CInt(DR("R")), CInt(DR("G")), CInt(DR("B")))
-                Alpha = CDbl(DR("alpha"))
-                alpha1 = If(IsDBNull(DR("alpha1")), 0, CDbl(DR("alpha1")))
-                alpha2 = If(IsDBNull(DR("alpha2")), 0, CDbl(DR("alpha2")))
-            End Using
+    ''' <summary>Colore ID della tabella (colori di un archivio aziendale, RGBalpha dell'archivio utente).</summary>
+    Public Sub Apri(cnn As IDbConnection, tabella As String, ID As Integer)
+        Using cmd = Comando(cnn, $"SELECT * FROM {tabella} WHERE ID=@ID", ID), DR = cmd.ExecuteReader
+            If Not DR.Read Then Exit Sub
+            azienda = DR("azienda").ToString : codice = DR("codice").ToString : nome = DR("nome").ToString
+            Colore = Color.FromArgb(CInt(DR("R")), CInt(DR("G")), CInt(DR("B")))
+            Alpha = CDbl(DR("alpha"))
+            alpha1 = If(IsDBNull(DR("alpha1")), 0, CDbl(DR("alpha1")))
+            alpha2 = If(IsDBNull(DR("alpha2")), 0, CDbl(DR("alpha2")))
         End Using
     End Sub
 

@@ -203,6 +203,56 @@ Public Class FrmMainPan
 
     End Sub
 
+    ''' <summary>
+    ''' Each node opens its page as an MDI child, after closing the previous one. Level 1 nodes are
+    ''' told apart by Name and level 3 nodes by Text, since their indexes shift with the wall.
+    ''' </summary>
+    Private Sub TrvProg_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TrvProg.AfterSelect
+        PulisciForm()
+        Select Case e.Node.Level
+            Case 0
+                FrmDatiProg.Show()
+            Case 1
+                Select Case e.Node.Name
+                    Case "ndClimaEst" : FrmClima.Show()
+                    Case "ndClimaInt" : FrmClimaInt.Show()
+                    Case "ndEdificio" : FrmDatiEdif.Show()
+                    Case "ndPareti" : FrmPareti.Show()
+                    Case "ndRelProg" : FrmRel.Show()
+                End Select
+            Case 2
+                FrmPareti.parete = modPan.Prog.Pareti(e.Node.Index)
+                FrmPareti.Show()
+            Case 3
+                Dim par As ClsParetePan = modPan.Prog.Pareti(e.Node.Parent.Index)
+                Select Case e.Node.Text
+                    Case "Trasmittanze"
+                        Using frm As New FrmUM With {.parete = par}
+                            frm.ShowDialog(Me)
+                        End Using
+                    Case "Rischio muffa"
+                        FrmFattTemp.parete = par
+                        FrmFattTemp.Show()
+                    Case "Condensa interstiziale"
+                        FrmPress.parete = par
+                        FrmPress.Show()
+                    Case "Condensa interstiziale oraria"
+                        FrmVapOra.parete = par
+                        FrmVapOra.Show()
+                    Case "Sfasamento e attenuazione"
+                        FrmTempEst.parete = par
+                        FrmTempEst.Show()
+                    Case "Tempo di asciugatura"
+                        FrmAsciug.parete = par
+                        FrmAsciug.Show()
+                    Case "Relazione"
+                        Using frm As New FrmSelRel With {.parete = par}
+                            frm.ShowDialog(Me)
+                        End Using
+                End Select
+        End Select
+    End Sub
+
     Private Sub TrvProg_NodeMouseClick(sender As Object, e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles TrvProg.NodeMouseClick
         If e.X > e.Node.Bounds.Left AndAlso e.X < e.Node.Bounds.Right Then
             If e.Node.Nodes.Count > 0 Then

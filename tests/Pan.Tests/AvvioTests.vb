@@ -5,6 +5,7 @@ Friend Module Ambiente
     ''' <summary>Archivi dell'installazione accanto alle prove, cartella utente nuova, progetto vuoto.</summary>
     Sub Prepara()
         ZenvozoIO.percorsoAppl = AppContext.BaseDirectory.TrimEnd("/"c, "\"c)
+        it.zenvozo.base.My.Settings.BShow = False
         it.zenvozo.base.My.Settings.IndirizzoAggiorn = IO.Path.Combine(IO.Path.GetTempPath(), "nessun-aggiornamento.txt")
         modAvvio.PreparaAvvio(IO.Path.Combine(IO.Path.GetTempPath(), "panTest" & Guid.NewGuid.ToString("N")))
     End Sub
