@@ -121,11 +121,12 @@ Public Class FrmDatiEdif
     Private Sub AggiornaU()
         With GrdUlim
             If .Rows.Count = 0 Then Exit Sub
-            ' Columns 0 to 2 are roofs, walls and floors.
+            ' Columns 0 to 2 are roofs, walls and floors, whose orientations are 0, 1 and -1.
             For i0 = 0 To 2
-                .Rows(0).Cells(i0).Value = Prog.Urif(i0)
-                .Rows(1).Cells(i0).Value = Prog.Ulim(i0)
-                .Rows(2).Cells(i0).Value = Prog.Udetr(i0)
+                Dim orient As Integer = {0, 1, -1}(i0)
+                .Rows(0).Cells(i0).Value = Prog.Urif(orient)
+                .Rows(1).Cells(i0).Value = Prog.Ulim(orient)
+                .Rows(2).Cells(i0).Value = Prog.Udetr(orient)
             Next
 
             .CurrentCell = Nothing

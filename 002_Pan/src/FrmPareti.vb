@@ -209,10 +209,14 @@ Public Class FrmPareti
             dlg.Controls.Add(uc)
             dlg.Controls.Add(ok)
             If dlg.ShowDialog(Me) <> DialogResult.OK OrElse uc.materiale Is Nothing OrElse uc.materiale.Descr = "" Then Exit Sub
-            Dim pos As Integer = If(grdStrati.CurrentRow Is Nothing, parete.materiali.Count, grdStrati.CurrentRow.Index + 1)
-            parete.materiali.Insert(pos, uc.materiale.Clone)
+            InserisciStrato(uc.materiale.Clone)
         End Using
+    End Sub
+
+    Friend Sub InserisciStrato(mat As ClsMateriale)
+        parete.materiali.Insert(If(grdStrati.CurrentRow Is Nothing, parete.materiali.Count, grdStrati.CurrentRow.Index + 1), mat)
         Aggiorna()
+        grdStrati.CurrentCell = grdStrati.Rows(parete.materiali.IndexOf(mat)).Cells(1)
     End Sub
 
     Private Sub TogliStrato()

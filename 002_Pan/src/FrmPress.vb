@@ -9,7 +9,7 @@ Public Class FrmPress
 
     ''' <summary>Parete analizzata: va impostata prima di mostrare la pagina.</summary>
     Public parete As ClsParetePan
-    Private ReadOnly grdPress As New DataGridView With {.Dock = DockStyle.Left, .Width = 560, .AllowUserToAddRows = False, .RowHeadersWidth = 110}
+    Friend ReadOnly grdPress As New DataGridView With {.Dock = DockStyle.Left, .Width = 560, .AllowUserToAddRows = False, .RowHeadersWidth = 110}
     Private chrPress As New Chart With {.Dock = DockStyle.Fill}
     Private ReadOnly cboMese As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Dock = DockStyle.Top}
     Private ReadOnly lstMesi As New CheckedListBox With {.Dock = DockStyle.Fill, .CheckOnClick = True}

@@ -18,7 +18,7 @@ Public Class FrmTempEst
     Private ReadOnly chkIrr As New CheckBox With {.Text = "Superficie irraggiata", .AutoSize = True}
     Private ReadOnly dtpIni As New DateTimePicker With {.Format = DateTimePickerFormat.Short, .Width = 110, .Value = New Date(2015, 7, 15)}
     Private ReadOnly dtpFin As New DateTimePicker With {.Format = DateTimePickerFormat.Short, .Width = 110, .Value = New Date(2015, 7, 21)}
-    Private ReadOnly lblRis As New Label With {.AutoSize = True, .Font = New Font(SystemFonts.DefaultFont, FontStyle.Bold)}
+    Friend ReadOnly lblRis As New Label With {.AutoSize = True, .Font = New Font(SystemFonts.DefaultFont, FontStyle.Bold)}
 
     Sub New()
         Inizializza(Me)

@@ -10,6 +10,15 @@ Friend Module Ambiente
         modAvvio.PreparaAvvio(IO.Path.Combine(IO.Path.GetTempPath(), "panTest" & Guid.NewGuid.ToString("N")))
     End Sub
 
+    ''' <summary>Lascia lavorare la coda dei messaggi per ms millisecondi (timer delle maschere).</summary>
+    Sub Attendi(ms As Integer)
+        Dim fine = Now.AddMilliseconds(ms)
+        While Now < fine
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
     ''' <summary>
     ''' Chiude le finestre di messaggio che la prova non attende (il caricamento della finestra
     ''' principale apre come progetto la riga di comando del processo di prova).
