@@ -354,13 +354,16 @@ Public Class ClsClima
     End Property
 
     ''' <summary>Esegue una SELECT con parametri posizionali e passa ogni riga a leggiRiga; apre e richiude la connessione se era chiusa.</summary>
-    Protected Shared Sub Leggi(cnn As OleDbConnection, sql As String, par As Object(), leggiRiga As Action(Of IDataReader))
+    Protected Shared Sub Leggi(cnn As IDbConnection, sql As String, par As Object(), leggiRiga As Action(Of IDataReader))
         Dim bApri As Boolean = cnn.State <> ConnectionState.Open
         If bApri Then cnn.Open()
         Try
-            Using cmd As New OleDbCommand(sql, cnn)
+            Using cmd As IDbCommand = cnn.CreateCommand
+                cmd.CommandText = sql
                 For Each p As Object In par
-                    cmd.Parameters.AddWithValue("?", p)
+                    Dim prm As IDbDataParameter = cmd.CreateParameter
+                    prm.Value = p
+                    cmd.Parameters.Add(prm)
                 Next
                 Using DR As IDataReader = cmd.ExecuteReader
                     While DR.Read
@@ -443,8 +446,8 @@ Public Class ClsClima
         Alt = Num(DR("alt"))
     End Sub
 
-    ''' <summary>Carica la località utente ID da cnn (archivio utente o file di progetto): anagrafica e medie mensili.</summary>
-    Public Overridable Sub ApriUte(cnn As OleDbConnection, ID As Integer)
+    ''' <summary>Carica la località utente ID da cnn (archivio utente o file di progetto, OleDb o SQLite): anagrafica e medie mensili.</summary>
+    Public Overridable Sub ApriUte(cnn As IDbConnection, ID As Integer)
         mID = ID
         mIndNorma = -1
         mTprogUte = Double.NaN

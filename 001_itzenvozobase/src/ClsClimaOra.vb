@@ -120,7 +120,7 @@ Public Class ClsClimaOra
     End Property
 
     ''' <summary>Località utente: con righe in datiOrari carica le ore e ne ricava le medie mensili.</summary>
-    Public Overrides Sub ApriUte(cnn As OleDbConnection, ID As Integer)
+    Public Overrides Sub ApriUte(cnn As IDbConnection, ID As Integer)
         bOreArchivio = False
         MyBase.ApriUte(cnn, ID)
         Dim n As Integer = 0

@@ -431,8 +431,8 @@ Public Class ClsParetePan
                 .Cells(0).AddParagraph("Sfasamento [-]")
                 ' Converts decimal hours to hours and minutes: 9.75 becomes "9h 45'". Fix
                 ' truncates the hours while the minutes are rounded, so 9.995 prints "9h 60'".
-                .Cells(1).AddParagraph(String.Concat(Fix(ParInerz.Phi), "h ", (60 * (ParInerz.Phi - Fix(ParInerz.Phi))).ToString("0"), "'"))
-                .Cells(2).AddParagraph(String.Concat(Fix(ParInerz.PhiEst), "h ", (60 * (ParInerz.PhiEst - Fix(ParInerz.PhiEst))).ToString("0"), "'"))
+                .Cells(1).AddParagraph(String.Concat(Fix(ParInerz.Phi).ToString, "h ", (60 * (ParInerz.Phi - Fix(ParInerz.Phi))).ToString("0"), "'"))
+                .Cells(2).AddParagraph(String.Concat(Fix(ParInerz.PhiEst).ToString, "h ", (60 * (ParInerz.PhiEst - Fix(ParInerz.PhiEst))).ToString("0"), "'"))
             End With
             With .AddRow
                 .Cells(0).AddParagraph("Capacità termica periodica interna [kJ/m²K]")
@@ -1050,14 +1050,25 @@ Public Class ClsParetePan
         If qNomi.Contains("nota") Then Nota = DR("nota").ToString
         If qNomi.Contains("bIso") Then BIso = Convert.ToBoolean(DR("bIso"))
     End Sub
-    ''' <summary>
-    ''' Unlike the OleDb overload, this one loads neither Sostenib nor Ponti.
-    ''' </summary>
     Public Overrides Sub Apri(cnn As SQLiteConnection, tabella As String, tabMat As String, ID As Integer, IDpar As Integer, Optional cat As String = "")
         MyBase.Apri(cnn, tabella, tabMat, ID, IDpar, "")
         CondSup.Apri(cnn, IDpar)
         CondSup.Orient = mOrient
         CondEsterne.Apri(cnn, IDpar)
+        Sostenib.Apri(cnn, IDpar)
+        Using cmd As New SQLiteCommand("SELECT * FROM ponti WHERE IDpar=@IDpar ORDER BY ID", cnn)
+            cmd.Parameters.AddWithValue("@IDpar", IDpar)
+            Try
+                Using DR = cmd.ExecuteReader
+                    While DR.Read
+                        Dim p As New ClsGiunto
+                        p.Apri(DR)
+                        Ponti.Add(p)
+                    End While
+                End Using
+            Catch
+            End Try
+        End Using
     End Sub
     Public Overrides Sub Salva(cnn As OleDb.OleDbConnection, tabella As String, tabellaMat As String, ID As Integer, IDpar As Integer)
         MyBase.Salva(cnn, tabella, tabellaMat, ID, IDpar)

@@ -433,13 +433,20 @@ Inherits ClsProg
             Await Task.Run(Sub()
                                Anagr.Apri(cnn)
                                ' The SQLite path reads the prog row through the IDataReader
-                               ' overload. The user-climate step of the OleDb Apri does not run
-                               ' here.
+                               ' overload, then the user climate as the OleDb Apri does.
                                Dim Cmd As New SQLiteCommand("SELECT * FROM prog", cnn)
                                Dim DR As SQLiteDataReader = Cmd.ExecuteReader
                                DR.Read()
                                Apri(DR)
                                DR.Close()
+                               If Clima.IndNorma < 0 Then
+                                   Dim ID As Integer = Clima.ID
+                                   Cmd.CommandText = "SELECT COUNT(*) FROM datiOrari WHERE IDloc=@IDloc"
+                                   Cmd.Parameters.AddWithValue("@IDloc", ID)
+                                   Clima = CreaClima(Convert.ToInt32(Cmd.ExecuteScalar()) > 0)
+                                   Cmd.Parameters.Clear()
+                                   Clima.ApriUte(cnn, ID)
+                               End If
                                CondInt.Apri(cnn, 0)
 
                                Cmd.CommandText = "SELECT * FROM pareti ORDER BY IDpar"

@@ -26,10 +26,10 @@ Public Class ClsSostenib
         Return New ClsSostenib With {.Ti = Ti, .Eta = Eta, .IndCombust = mIndCombust, .OreRisc = OreRisc}
     End Function
 
-    Public Sub Apri(cnn As OleDb.OleDbConnection, IDpar As Integer)
+    Public Sub Apri(cnn As IDbConnection, IDpar As Integer)
         Dim strSQL As String = String.Format("SELECT * FROM sostenib WHERE IDpar={0}", IDpar)
-        Dim cmd As New OleDb.OleDbCommand(strSQL, cnn)
-        Dim dr As OleDb.OleDbDataReader
+        Dim cmd As IDbCommand = cnn.CreateCommand : cmd.CommandText = strSQL
+        Dim dr As IDataReader
         Try
             dr = cmd.ExecuteReader()
         Catch ex As Exception
@@ -37,10 +37,7 @@ Public Class ClsSostenib
             Exit Sub
         End Try
 
-        If dr.HasRows Then
-            dr.Read()
-            Apri(dr)
-        End If
+        If dr.Read() Then Apri(dr)
 
         dr.Close()
     End Sub

@@ -69,6 +69,7 @@ Public Class FrmRel
             chk.Enabled = True
 
         Next
+        FrmSelRel.parete = Nothing
 
         FrmSelRel.ShowDialog()
 
