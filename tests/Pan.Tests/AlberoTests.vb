@@ -12,8 +12,9 @@ Public Class AlberoTests
         messaggi = ChiudiMessaggi()
         frm = Global.Pan.My.MyProject.Forms.FrmMainPan
         frm.Show()
-        ' Il caricamento apre come progetto la riga di comando del processo di prova, poi l'albero.
-        Attendi(300)
+        ' Il caricamento apre come progetto la riga di comando del processo di prova, poi la pagina
+        ' dei dati di progetto.
+        Attendi(5000, Function() frm.MdiChildren.Any(Function(f) f.Visible))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -4,16 +4,18 @@ Imports Pan
 Friend Module Ambiente
     ''' <summary>Archivi dell'installazione accanto alle prove, cartella utente nuova, progetto vuoto.</summary>
     Sub Prepara()
+        ' Ogni prova parte da una finestra principale nuova (chiude quella lasciata da un'altra prova).
+        Global.Pan.My.MyProject.Forms.FrmMainPan = Nothing
         ZenvozoIO.percorsoAppl = AppContext.BaseDirectory.TrimEnd("/"c, "\"c)
         it.zenvozo.base.My.Settings.BShow = False
         it.zenvozo.base.My.Settings.IndirizzoAggiorn = IO.Path.Combine(IO.Path.GetTempPath(), "nessun-aggiornamento.txt")
         modAvvio.PreparaAvvio(IO.Path.Combine(IO.Path.GetTempPath(), "panTest" & Guid.NewGuid.ToString("N")))
     End Sub
 
-    ''' <summary>Lascia lavorare la coda dei messaggi per ms millisecondi (timer delle maschere).</summary>
-    Sub Attendi(ms As Integer)
+    ''' <summary>Lascia lavorare la coda dei messaggi per ms millisecondi (timer delle maschere), o finché finoA è vera.</summary>
+    Sub Attendi(ms As Integer, Optional finoA As Func(Of Boolean) = Nothing)
         Dim fine = Now.AddMilliseconds(ms)
-        While Now < fine
+        While Now < fine AndAlso Not (finoA IsNot Nothing AndAlso finoA())
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         End While
