@@ -53,6 +53,23 @@ Public Class AvvioTests
             Application.DoEvents()
             Dim ndProg = frm.TrvProg.Nodes("ndProg")
             Assert.Equal({"ndClimaEst", "ndClimaInt", "ndEdificio", "ndPareti", "ndRelProg"}, ndProg.Nodes.Cast(Of TreeNode).Select(Function(n) n.Name))
+            ' L'indirizzo degli aggiornamenti non risponde: nessun collegamento.
+            Assert.False(frm.lnkAggiorn.Visible)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AggiornamentoMostraIlCollegamento()
+        Ambiente.Prepara()
+        Dim f = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(f, "99.0.0" & vbLf & "https://localhost/setupPan.zip")
+        it.zenvozo.base.My.Settings.IndirizzoAggiorn = New Uri(f).AbsoluteUri
+        Using t = ChiudiMessaggi()
+            Dim frm = Global.Pan.My.MyProject.Forms.FrmMainPan
+            frm.Show()
+            Attendi(3000, Function() frm.lnkAggiorn.Visible)
+            Assert.Equal("È disponibile la versione 99.0.0. Scaricala ora.", frm.lnkAggiorn.Text)
             frm.Close()
         End Using
     End Sub
