@@ -137,7 +137,7 @@ Public Class ClsProg
     End Function
 
     ''' <summary>Passa al clima orario o mensile conservando località e dati del clima corrente.</summary>
-    Public Sub ApriClima(bOra As Boolean)
+    Public Overridable Sub ApriClima(bOra As Boolean)
         If Clima IsNot Nothing AndAlso TypeOf Clima Is ClsClimaOra = bOra Then Exit Sub
         Dim c As ClsClima = CreaClima(bOra)
         If Clima IsNot Nothing Then c.CopiaDa(Clima)

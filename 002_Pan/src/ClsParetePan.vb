@@ -39,19 +39,23 @@ Public Class ClsParetePan
         Me.New(Prog.Clima)
     End Sub
     Public Sub New(cli As ClsClima)
-        mClima = cli
         CondSup = New ClsCondSup
         CondSup.controTerra.Muri.Add(New ClsElemTerra)
-        ' The calculator kind is fixed here, from the climate at construction time. VapOra
-        ' converts mVap to ClsGlaserOra, so it only works on objects built while the climate was a
-        ' ClsClimaOra; otherwise the conversion throws InvalidCastException.
-        mVap = If(TypeOf Clima Is ClsClimaOra, New ClsGlaserOra(Me), New ClsGlaser(Me))
+        Clima = cli
     End Sub
-    ''' <summary>The climate given at construction, else the project's.</summary>
-    Public ReadOnly Property Clima As ClsClima
+    ''' <summary>
+    ''' The climate given at construction or set later, else the project's. Setting it also picks
+    ''' the condensation calculator: the hourly one (VapOra) for a ClsClimaOra, the monthly one
+    ''' otherwise.
+    ''' </summary>
+    Public Property Clima As ClsClima
         Get
             Return If(mClima, Prog.Clima)
         End Get
+        Set(cli As ClsClima)
+            mClima = cli
+            mVap = If(TypeOf Clima Is ClsClimaOra, New ClsGlaserOra(Me), New ClsGlaser(Me))
+        End Set
     End Property
     ''' <summary>
     ''' Copies this class's own state on top of the base copy. MyBase.CreaCopia must return a

@@ -39,6 +39,21 @@ Inherits ClsProg
         End Get
     End Property
 
+    ''' <summary>
+    ''' A change between monthly and hourly climate reaches the structures (their condensation
+    ''' calculator) and, once the tree lists them, their nodes.
+    ''' </summary>
+    Public Overrides Sub ApriClima(bOra As Boolean)
+        Dim prima As ClsClima = Clima
+        MyBase.ApriClima(bOra)
+        If Clima Is prima Then Exit Sub
+        Pareti.ForEach(Sub(par) par.Clima = Clima)
+        If My.Forms.m_FrmMainPan Is Nothing OrElse FrmMainPan.TrvProg.Nodes(0).Nodes("ndPareti").Nodes.Count <> Pareti.Count Then Exit Sub
+        For i As Integer = 0 To Pareti.Count - 1
+            FrmMainPan.ScriviNodo(i)
+        Next
+    End Sub
+
     Public Overrides Function Urif(ByVal orient As Integer) As Double
         ' Orientations above 1 are clamped to 1 and get the walls' value; 0 (roofs) and -1
         ' (floors) pass through unchanged. The same clamp applies to Ulim and Udetr.

@@ -64,6 +64,14 @@ Public Class AlberoTests
     End Sub
 
     <Fact>
+    Public Sub ClimaMensileRaggiungeStruttureENodi()
+        Dim nd = CostruisciParete()
+        modPan.Prog.ApriClima(False)
+        Assert.IsNotType(Of ClsGlaserOra)(modPan.Prog.Pareti(0).Vap)
+        Assert.DoesNotContain("Condensa interstiziale oraria", nd.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+    End Sub
+
+    <Fact>
     Public Sub PagineDiAnalisiMostranoIRisultati()
         Dim nd = CostruisciParete()
         Dim pagina = Function(testo As String) Seleziona(nd.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = testo))
