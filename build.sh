@@ -2,7 +2,7 @@
 # Builds everything; "test" then runs the tests under Mono and Xvfb; "run" starts the program.
 set -euo pipefail
 cd "$(dirname "$0")"
-export MONO_IOMAP=all
+export MONO_IOMAP=all LC_ALL=C.UTF-8
 case "${1:-}" in
   test)
     dotnet build tests/Pan.Tests -nologo -v q
