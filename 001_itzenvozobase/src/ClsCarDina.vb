@@ -125,6 +125,7 @@ Public Class ClsCarDina
                         Dim v As Double = CDbl(DR(i))
                         Select Case DR.GetName(i).ToLower
                             Case "bdina" : Bdina = v
+                            Case "tipo" : Tipo = v
                             Case "tipoum" : TipoUM = v
                             Case "ft" : Ft = v
                             Case "fw" : Fw = v
@@ -154,6 +155,36 @@ Public Class ClsCarDina
             Next
             LambdaMis.Y = tab("LambdaW").Select(Function(p) p.x).ToArray
             LambdaMis.Vy = tab("LambdaW").Select(Function(p) p.v).ToArray
+        End Using
+    End Sub
+
+    ''' <summary>Scrive i dati del materiale IDmat (riga nr) nelle tabelle carDina e carDinaCurva, al posto dei precedenti.</summary>
+    Public Sub Salva(cnn As SQLiteConnection, tr As SQLiteTransaction, IDmat As Integer, nr As Integer)
+        Using cmd As New SQLiteCommand("DELETE FROM carDina WHERE IDmat=@IDmat AND nr=@nr", cnn, tr)
+            cmd.Parameters.AddWithValue("@IDmat", IDmat)
+            cmd.Parameters.AddWithValue("@nr", nr)
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "DELETE FROM carDinaCurva WHERE IDmat=@IDmat AND nr=@nr"
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "INSERT INTO carDina (IDmat, nr, Bdina, Tipo, TipoUM, Ft, Fw, W100, Wrif, UrRif, UrProg, Tprog, LambdaD) " &
+                "VALUES (@IDmat, @nr, @Bdina, @Tipo, @TipoUM, @Ft, @Fw, @W100, @Wrif, @UrRif, @UrProg, @Tprog, @LambdaD)"
+            For Each v In {("@Bdina", CDbl(Bdina)), ("@Tipo", mTipo), ("@TipoUM", TipoUM), ("@Ft", Ft), ("@Fw", Fw), ("@W100", W100), ("@Wrif", Wrif),
+                           ("@UrRif", UrRif), ("@UrProg", UrProg), ("@Tprog", Tprog), ("@LambdaD", LambdaD)}
+                cmd.Parameters.AddWithValue(v.Item1, v.Item2)
+            Next
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "INSERT INTO carDinaCurva (IDmat, nr, curva, X, V) VALUES (@IDmat, @nr, @curva, @X, @V)"
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("@IDmat", IDmat)
+            cmd.Parameters.AddWithValue("@nr", nr)
+            Dim pc = cmd.Parameters.Add("@curva", DbType.String), px = cmd.Parameters.Add("@X", DbType.Double), pv = cmd.Parameters.Add("@V", DbType.Double)
+            For Each t In {("Wmis", Wmis), ("Dws", Dws), ("Dww", Dww), ("MuMis", MuMis), ("Sd", Sd), ("LambdaT", CType(LambdaMis, ClsTabMis)),
+                           ("LambdaW", New ClsTabMis With {.X = LambdaMis.Y, .Vx = LambdaMis.Vy})}
+                For i = 0 To If(t.Item2.X?.Length, 0) - 1
+                    pc.Value = t.Item1 : px.Value = t.Item2.X(i) : pv.Value = t.Item2.Vx(i)
+                    cmd.ExecuteNonQuery()
+                Next
+            Next
         End Using
     End Sub
 

@@ -182,6 +182,7 @@ Public Class ClsMateriale
                 Case "vent" : Vent = CByte(v)
                 Case "areavent" : areaVent = CDbl(v)
                 Case "bute" : bUte = CByte(v)
+                Case "bdina" : CarDina.Bdina = CByte(v)
             End Select
         Next
     End Sub
@@ -197,7 +198,7 @@ Public Class ClsMateriale
 
     ''' <summary>
     ''' Salva il materiale nell'archivio utente (riga nr 0 della tabella materiali, nuovo ID se assente)
-    ''' e i suoi dati LCA nella tabella matSost.
+    ''' e i suoi dati LCA (matSost) e igrotermici (carDina).
     ''' </summary>
     Public Sub Salva(cnn As SQLiteConnection, tabella As String)
         Using tr = cnn.BeginTransaction
@@ -210,13 +211,14 @@ Public Class ClsMateriale
                 cmd.Transaction = tr
                 cmd.ExecuteNonQuery()
             End Using
-            Using cmd = Comando(cnn, $"INSERT INTO {tabella} (ID, nr, azienda, cat, descr, spess, rho, lambda, c, mu, rigDin, epsEst, epsInt) " &
-                    "VALUES (@ID, 0, @azienda, @cat, @descr, @spess, @rho, @lambda, @c, @mu, @rigDin, @epsEst, @epsInt)",
-                    ID, azienda, cat, Descr, Spess, Rho, Lambda, C, Mu, rigDin, epsEst, epsInt)
+            Using cmd = Comando(cnn, $"INSERT INTO {tabella} (ID, nr, azienda, cat, descr, spess, rho, lambda, c, mu, rigDin, epsEst, epsInt, bDina) " &
+                    "VALUES (@ID, 0, @azienda, @cat, @descr, @spess, @rho, @lambda, @c, @mu, @rigDin, @epsEst, @epsInt, @bDina)",
+                    ID, azienda, cat, Descr, Spess, Rho, Lambda, C, Mu, rigDin, epsEst, epsInt, CarDina.Bdina)
                 cmd.Transaction = tr
                 cmd.ExecuteNonQuery()
             End Using
             DatiSost.Salva(cnn, tr, ID)
+            CarDina.Salva(cnn, tr, ID, 0)
             tr.Commit()
         End Using
     End Sub

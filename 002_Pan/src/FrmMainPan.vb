@@ -135,7 +135,7 @@ Public Class FrmMainPan
         If dlgApri.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' The previous path must be captured before percorsoDb is overwritten.
             ZenvozoIO.old_percorsoDb = percorsoDb
-            percorsoDb = dlgApri.FileName.Replace("\zenvozoU.db", "")
+            percorsoDb = IO.Path.GetDirectoryName(dlgApri.FileName)
             System.IO.File.WriteAllText(percorsoUte & "\percorsoDb.txt", percorsoDb)
 
             MessageBox.Show(String.Format("Selezionato il percorso '{0}'", percorsoDb), "Modifica percorso archivio", MessageBoxButtons.OK, MessageBoxIcon.Warning)

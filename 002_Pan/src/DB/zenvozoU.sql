@@ -1,7 +1,7 @@
 -- PAN 8 user archive template (ZenvozoIO.connUte, DB/zenvozoU.db): same units as zenvozo.sql; RGBalpha alpha = solar absorptance, alpha1 > 0 = reflective pigment
 CREATE TABLE materiali (ID INTEGER NOT NULL, nr INTEGER NOT NULL DEFAULT 0, azienda TEXT NOT NULL DEFAULT '', cat TEXT, descr TEXT,
   spess REAL DEFAULT 0, rho REAL DEFAULT 0, lambda REAL DEFAULT 0, c REAL DEFAULT 0, mu REAL DEFAULT 0,
-  rigDin REAL DEFAULT 0, epsEst REAL DEFAULT 0.9, epsInt REAL DEFAULT 0.9);
+  rigDin REAL DEFAULT 0, epsEst REAL DEFAULT 0.9, epsInt REAL DEFAULT 0.9, bDina INTEGER DEFAULT 0);
 INSERT INTO materiali (ID,nr,azienda,cat,descr,spess,rho,lambda,c,mu) VALUES
 (1,0,'UTE','ISO','Pannello in fibra di canapa',0.1,40,0.04,1700,2),
 (2,0,'UTE','PCM','Pannello in argilla con PCM (fusione 25 °C)',0.02,1300,0.4,1000,8);
@@ -66,7 +66,7 @@ INSERT INTO pareti (ID,IDpar,descr,orient,U,spess,massaSup,rsi,rse,seAlpha) VALU
 CREATE TABLE paretiMat (IDpar INTEGER NOT NULL, nr INTEGER NOT NULL, cat TEXT, descr TEXT,
   spess REAL NOT NULL DEFAULT 0, rho REAL NOT NULL DEFAULT 0, lambda REAL NOT NULL DEFAULT 0,
   ID INTEGER DEFAULT 0, azienda TEXT DEFAULT '', c REAL DEFAULT 0, mu REAL DEFAULT 1, res REAL DEFAULT 0,
-  epsEst REAL DEFAULT 0.9, epsInt REAL DEFAULT 0.9, rigDin REAL DEFAULT 0, vent INTEGER DEFAULT 0, areaVent REAL DEFAULT 0);
+  epsEst REAL DEFAULT 0.9, epsInt REAL DEFAULT 0.9, rigDin REAL DEFAULT 0, vent INTEGER DEFAULT 0, areaVent REAL DEFAULT 0, bUte INTEGER DEFAULT 0);
 INSERT INTO paretiMat (IDpar,nr,cat,descr,spess,rho,lambda,ID,azienda,c,mu,res) VALUES
 (1,1,'INT','Intonaco di calce e cemento',0.008,1800,0.9,2,'',1000,20,0),
 (1,2,'ISO','Polistirene espanso sinterizzato con grafite (EPS grigio)',0.12,17,0.031,51,'',1450,50,0),
