@@ -20,6 +20,7 @@ Public Module ZenvozoGraf
     Public Sub DisegnaChkSelInGrd(chk As CheckBox, grd As DataGridView, colIndex As Integer)
         If grd.Columns.Count <= colIndex Then Exit Sub
         Dim r As Rectangle = grd.GetCellDisplayRectangle(colIndex, -1, True)
+        chk.AutoSize = False ' con AutoSize la misura torna quella del testo e ogni disegno della griglia rifà il layout
         chk.Size = New Size(15, 15)
         chk.Location = New Point(grd.Left + r.X + (r.Width - chk.Width) \ 2, grd.Top + r.Y + (r.Height - chk.Height) \ 2)
         chk.BringToFront()

@@ -40,7 +40,7 @@ Friend Module Dialoghi
     End Function
 
     Function Premi(f As Control, nome As String) As Boolean
-        DirectCast(Tutti(f).First(Function(c) c.Name = nome), Button).PerformClick()
+        DirectCast(Tutti(f).First(Function(c) c.Name = nome OrElse c.Text = nome), Button).PerformClick()
         Return True
     End Function
 End Module
@@ -209,6 +209,38 @@ Public Class ArchiviTests
             Premi(uc, "btnSalva")
             Assert.Equal("Laterizio igrometrico", uc.materiale.Descr)
             Assert.Equal({1.0, 16, 0.5, 0.02}, {uc.materiale.CarDina.Bdina, uc.materiale.CarDina.Tipo, uc.materiale.CarDina.LambdaD, uc.materiale.CarDina.W50})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CurvaPcmImportataESalvata()
+        Ambiente.Prepara()
+        Dim file = IO.Path.Combine(ZenvozoIO.percorsoDb, "curva.csv")
+        IO.File.WriteAllText(file, "T;Cp;CpDec" & vbLf & "20;1,0;1,0" & vbLf & "25;8,0;6,0" & vbLf & "25;9,0;7,0" & vbLf & "30;1,0;1,0" & vbLf)
+        Dim doppia As Boolean ' frmTdoppia mostra come secondo punto la riga 25;8;6 (l'ordinamento mette la ripetuta prima)
+        Using t = Rispondi(AddressOf Messaggi, ScegliFile(file),
+                           Function(g)
+                               doppia = doppia OrElse g.GetType Is GetType(frmTdoppia)
+                               Return g.GetType Is GetType(frmTdoppia) AndAlso Premi(g, "Tieni il secondo")
+                           End Function,
+                           Function(g)
+                               If g.GetType IsNot GetType(FrmCp) Then Return False
+                               Dim cp = DirectCast(g, FrmCp)
+                               ' Senza gestore di finestre Xvfb non attiva la finestra: l'evento Activated si dà qui.
+                               If cp.cboPcm.SelectedIndex < 0 Then GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cp, {EventArgs.Empty})
+                               cp.btnImporta.PerformClick()
+                               cp.btnSalva.PerformClick()
+                               cp.btnOk.PerformClick()
+                               Return True
+                           End Function), f As New FrmArchMat
+            f.Show()
+            Dim grd = DirectCast(Tutti(f.UcArchMat1).First(Function(c) c.Name = "grdMat"), DataGridView)
+            grd.CurrentCell = grd.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("cat").Value = "PCM").Cells("descr")
+            f.btnCp.PerformClick()
+        End Using
+        Assert.True(doppia)
+        Using cmd As New SQLiteCommand("SELECT group_concat(T || ':' || Cp || ':' || CpDec, ' ') FROM (SELECT * FROM cp WHERE IDcurva=2 ORDER BY T)", ZenvozoIO.connUte)
+            Assert.Equal("20.0:1.0:1.0 25.0:8.0:6.0 30.0:1.0:1.0", cmd.ExecuteScalar)
         End Using
     End Sub
 End Class
