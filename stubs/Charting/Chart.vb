@@ -1,10 +1,8 @@
 ' Stand-in for System.Windows.Forms.DataVisualization.Charting (Mono's throws NotImplementedException): the Chart control, a plain System.Drawing renderer.
 Imports System.ComponentModel
-Imports System.Drawing
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.IO
-Imports System.Linq
 
 Namespace System.Windows.Forms.DataVisualization.Charting
 

@@ -1,9 +1,7 @@
 ' Stand-in for System.Windows.Forms.DataVisualization.Charting (Mono's throws NotImplementedException): the chart object model (the Chart control and its renderer are in Chart.vb).
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
-Imports System.Drawing
 Imports System.Globalization
-Imports System.Linq
 
 Namespace System.Windows.Forms.DataVisualization.Charting
 

@@ -1,5 +1,4 @@
 ' Stand-in for System.Data.OleDb (Jet/ACE is not on this machine): turns the Jet SQL the program writes into SQLite SQL.
-Imports System.Collections.Generic
 Imports System.Text
 
 Namespace System.Data.OleDb

@@ -1,9 +1,7 @@
 ' Stand-in for System.Data.OleDb (Jet/ACE is not on this machine): OleDbCommand, OleDbParameter and OleDbParameterCollection, running the translated Jet SQL on System.Data.SQLite with parameters bound by position.
 Imports System.Collections
-Imports System.Collections.Generic
 Imports System.Data.Common
 Imports System.Data.SQLite
-Imports System.Linq
 
 Namespace System.Data.OleDb
 

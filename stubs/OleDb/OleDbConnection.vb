@@ -2,7 +2,6 @@
 Imports System.Data.Common
 Imports System.Data.SQLite
 Imports System.IO
-Imports System.Linq
 
 Namespace System.Data.OleDb
 

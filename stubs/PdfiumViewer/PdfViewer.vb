@@ -1,8 +1,6 @@
 ' Stand-in for PdfiumViewer (native pdfium is not available under Mono): PdfDocument.Load reads the page count with PDFsharp; PdfViewer shows one page at a time, drawn by poppler's pdftoppm (a blank numbered page when pdftoppm is missing).
 Imports System.Diagnostics
-Imports System.Drawing
 Imports System.IO
-Imports System.Windows.Forms
 
 Public Interface IPdfDocument
     ReadOnly Property PageCount As Integer

@@ -1,7 +1,5 @@
 ' Post-build tool for the System.Data.OleDb stand-in: in every .dll/.exe of a folder, points the type references of namespace System.Data.OleDb that lie in System.Data at the stand-in assembly System.Data.OleDb, then checks that the stand-in has every OleDb member those assemblies use.
-Imports System.Collections.Generic
 Imports System.IO
-Imports System.Linq
 Imports Mono.Cecil
 Imports Mono.Cecil.Cil
 

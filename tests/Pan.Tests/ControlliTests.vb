@@ -1,5 +1,4 @@
 Imports System.Data.SQLite
-Imports System.Windows.Forms
 
 ''' <summary>Controlli e maschere della libreria, mostrati sotto Xvfb.</summary>
 Public Class ControlliTests
