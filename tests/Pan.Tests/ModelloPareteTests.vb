@@ -37,6 +37,20 @@ Public Class ModelloPareteTests
     End Sub
 
     <Fact>
+    Public Sub PareteTotale_stessi_valori()
+        ' La parete monolitica della libreria: stessa parete, stessa catena di calcolo.
+        Dim p As New ClsPareteTotale(Nothing)
+        p.materiali.Add(Mat("CLS", 0.3, 1.8, 2400, 1000))
+        p.Orient = 1
+        p.BsupE = 4
+        p.CalcF()
+        Assert.Equal(2.9703, p.U, 4)
+        Assert.Equal(0.8968, p.Yie, 4)
+        Assert.Equal(0.3019, p.F, 4)
+        Assert.Equal(8.34, p.Phi, 2)
+    End Sub
+
+    <Fact>
     Public Sub Pavimento_su_terreno()
         ' A 100 m², P 40 m: B' = 5; dt = 0,3 + 2/0,5 = 4,3 < B' -> U = 2·2/(5π+4,3)·ln(5π/4,3+1) = 0,3074
         Dim t As New ClsTerra
