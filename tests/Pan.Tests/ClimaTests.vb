@@ -74,16 +74,32 @@ Public Class ArchivioClimaTests
 
     <Fact>
     Public Sub ImportaFoglioERilegge()
-        Dim dt As New DataTable
-        For k = 1 To 3 : dt.Columns.Add(ChrW(64 + k)) : Next
-        dt.Rows.Add("T", "P", "UR")
-        For m = 1 To 12 : dt.Rows.Add((m * 2).ToString, "800", "70") : Next
-        Dim d(17) As (selez As Boolean, col As Integer)
-        d(0) = (True, 1) : d(13) = (True, 2) : d(14) = (True, 3)
-        Dim c As New ClsClima With {.IndNorma = -1, .Comune = "Prova Excel"}
-        c.Importa(dt, 2, d, Nothing, Nothing)
+        ' Un foglio Excel con temperatura, pressione e umidità mensili, importato da FrmImportaExcel.
+        Dim f = ZenvozoIO.percorsoDb & ".xlsx"
+        Using wb As New ClosedXML.Excel.XLWorkbook
+            Dim ws = wb.Worksheets.Add("Dati")
+            ws.Cell(1, 1).Value = "T" : ws.Cell(1, 2).Value = "P" : ws.Cell(1, 3).Value = "UR"
+            For m = 1 To 12
+                ws.Cell(m + 1, 1).Value = m * 2 : ws.Cell(m + 1, 2).Value = 800 : ws.Cell(m + 1, 3).Value = 70
+            Next
+            wb.SaveAs(f)
+        End Using
+        ZenvozoIO.Prog = New ClsProg
+        ZenvozoIO.Prog.ApriClima(False)
+        ZenvozoIO.Prog.Clima.IndNorma = -1
+        ZenvozoIO.Prog.Clima.Comune = "Prova Excel"
+        Using frm As New FrmImportaExcel With {.Tag = f}
+            frm.Show()
+            frm.CboFogli.SelectedIndex = 0
+            For Each r In {(0, "A"), (13, "B"), (14, "C")}
+                frm.GrdDati.Rows(r.Item1).Cells(0).Value = True
+                frm.GrdDati.Rows(r.Item1).Cells(2).Value = r.Item2
+            Next
+            frm.NrRigaIni.Value = 2
+            frm.BtnImporta.PerformClick()
+        End Using
         Dim l As New ClsClima With {.IndNorma = -1}
-        l.ID = c.ID
+        l.ID = ZenvozoIO.Prog.Clima.ID
         Assert.Equal("Prova Excel", l.Comune) : Assert.Equal(6, l.Te(3), 3) : Assert.Equal(800, l.Press(3), 3)
     End Sub
 End Class
