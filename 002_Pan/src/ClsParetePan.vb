@@ -1032,17 +1032,20 @@ Public Class ClsParetePan
         ' duplicates them. Any error, including a missing table, is swallowed and keeps the
         ' bridges read up to that point.
         Using cmd As New OleDb.OleDbCommand(($"SELECT * FROM ponti WHERE IDpar={IDpar} ORDER BY ID"), cnn)
-            Try
-                Using DR As OleDb.OleDbDataReader = cmd.ExecuteReader
-                    While DR.Read
-                        Dim p As New ClsGiunto
-                        p.Apri(DR)
-                        Ponti.Add(p)
-                    End While
-                End Using
-            Catch
-            End Try
+            ApriPonti(cmd)
         End Using
+    End Sub
+    Private Sub ApriPonti(cmd As IDbCommand)
+        Try
+            Using DR = cmd.ExecuteReader
+                While DR.Read
+                    Dim p As New ClsGiunto
+                    p.Apri(DR)
+                    Ponti.Add(p)
+                End While
+            End Using
+        Catch
+        End Try
     End Sub
     Public Overrides Sub Apri(DR As IDataReader)
         MyBase.Apri(DR)
@@ -1062,16 +1065,7 @@ Public Class ClsParetePan
         Sostenib.Apri(cnn, IDpar)
         Using cmd As New SQLiteCommand("SELECT * FROM ponti WHERE IDpar=@IDpar ORDER BY ID", cnn)
             cmd.Parameters.AddWithValue("@IDpar", IDpar)
-            Try
-                Using DR = cmd.ExecuteReader
-                    While DR.Read
-                        Dim p As New ClsGiunto
-                        p.Apri(DR)
-                        Ponti.Add(p)
-                    End While
-                End Using
-            Catch
-            End Try
+            ApriPonti(cmd)
         End Using
     End Sub
     Public Overrides Sub Salva(cnn As OleDb.OleDbConnection, tabella As String, tabellaMat As String, ID As Integer, IDpar As Integer)
