@@ -421,17 +421,7 @@ Public Class ClsClima
 
     ''' <summary>Legge da cnn (archivio utente o file di progetto) l'identità del clima salvata nella tabella prog e carica i dati.</summary>
     Public Sub Apri(cnn As OleDbConnection)
-        Dim bApri As Boolean = cnn.State <> ConnectionState.Open
-        If bApri Then cnn.Open()
-        Try
-            Using cmd As New OleDbCommand("SELECT IDcom, alt, sigla, siglaRif, indNorma, indGG FROM prog", cnn)
-                Using DR As IDataReader = cmd.ExecuteReader
-                    If DR.Read Then Apri(DR)
-                End Using
-            End Using
-        Finally
-            If bApri Then cnn.Close()
-        End Try
+        Leggi(cnn, "SELECT IDcom, alt, sigla, siglaRif, indNorma, indGG FROM prog", {}, AddressOf Apri)
     End Sub
 
     ''' <summary>Identità del clima da una riga di prog (IDcom, alt, sigla, siglaRif, indNorma, indGG); i dati della norma si rileggono dall'archivio.</summary>
