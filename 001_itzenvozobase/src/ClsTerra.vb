@@ -89,7 +89,7 @@ Public Class ClsTerra
         End If
         If Muri.Any AndAlso Muri(0).U > 0 AndAlso zz > 0 Then
             Dim dw As Double = lam / Muri(0).U
-            Dim dt As Double = Math.Max(Pavimento.mD, dw)
+            Dim dt As Double = Math.Min(Pavimento.mD, dw)
             mUmuro = 2 * lam / (Math.PI * zz) * (1 + 0.5 * dt / (dt + zz)) * Math.Log(zz / dw + 1)
         End If
     End Sub

@@ -139,7 +139,7 @@ Public Class ClsGlaserOra
         'Verifica delle pressioni maggiori di quella di saturazione
         For inT = 2 To interfacce.Count
             prInterf = interfacce(inT - 1)
-            If prInterf.Press(Index) > ZenvozoUtil.PressSat(prInterf(Index), 0) Then
+            If prInterf.Press(Index) >= ZenvozoUtil.PressSat(prInterf(Index), 0) Then
                 prInterf.pCond = 1
                 prInterf.bCond = True
                 prInterf.Press(Index) = ZenvozoUtil.PressSat(prInterf(Index), 0)

@@ -962,7 +962,7 @@ Public Class ClsParetePan
                     .Cells(1).Shading.Color = MigraDoc.DocumentObjectModel.Color.FromRgb(SupEst.Colore.R, SupEst.Colore.G, SupEst.Colore.B)
                     ' An RGB sum below 383, about half of 765, gets white text; 100,100,100 sums
                     ' to 300 and gets white.
-                    .Cells(1).Format.Font.Color = If(SupEst.Colore.R + SupEst.Colore.G + SupEst.Colore.B < 383,
+                    .Cells(1).Format.Font.Color = If(CInt(SupEst.Colore.R) + SupEst.Colore.G + SupEst.Colore.B < 383,
                                                      Colors.White, Colors.Black)
                 End With
                 With .AddRow

@@ -172,9 +172,9 @@ Public Class FrmFattTemp
         ' The second symbol shows only when BsupI is 0 and BsupE is 1.
         lblConfr2Rmin100.Visible = (parete.BsupI = 0 And parete.BsupE = 1)
 
-        ' b is 1 when bCond is not 2. The label takes the symbol from Item1 and the colour from
-        ' Item2.
-        b = Convert.ToByte(Not parete.bCond = 2) 'La condizione Rsi min per rischio condensazione supreriale è indipendente da orientamento nord
+        ' b is 1 when BcondSup is False, as in the report's "Verifica limite" row. The label takes
+        ' the symbol from Item1 and the colour from Item2.
+        b = Convert.ToByte(Not parete.BcondSup) 'La condizione Rsi min per rischio condensazione supreriale è indipendente da orientamento nord
         lblConfr1Rmin100.Text = SetComparisonResult(b).Item1
         lblConfr1Rmin100.ForeColor = SetComparisonResult(b).Item2
 

@@ -16,6 +16,8 @@ Public Class FrmTempEst
     Private ReadOnly txtEps As New TextBox With {.Width = 50}
     Private ReadOnly chkPig As New CheckBox With {.Text = "Pigmento riflettente", .AutoSize = True}
     Private ReadOnly chkIrr As New CheckBox With {.Text = "Superficie irraggiata", .AutoSize = True}
+    ''' <summary>Spuntata: il periodo scelto dell'anno orario (BclimaAnno = 1); altrimenti il giorno di progetto.</summary>
+    Private ReadOnly chkPeriodo As New CheckBox With {.Text = "Periodo dal", .AutoSize = True}
     Private ReadOnly dtpIni As New DateTimePicker With {.Format = DateTimePickerFormat.Short, .Width = 110, .Value = New Date(2015, 7, 15)}
     Private ReadOnly dtpFin As New DateTimePicker With {.Format = DateTimePickerFormat.Short, .Width = 110, .Value = New Date(2015, 7, 21)}
     Friend ReadOnly lblRis As New Label With {.AutoSize = True, .Font = New Font(SystemFonts.DefaultFont, FontStyle.Bold)}
@@ -31,7 +33,7 @@ Public Class FrmTempEst
         Dim dati As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
         dati.Controls.AddRange({New Label With {.Text = "Esposizione", .AutoSize = True}, cboOrient, btnColore,
                                 New Label With {.Text = "α", .AutoSize = True}, txtAlpha, New Label With {.Text = "ε", .AutoSize = True}, txtEps,
-                                chkPig, chkIrr, New Label With {.Text = "Periodo dal", .AutoSize = True}, dtpIni,
+                                chkPig, chkIrr, chkPeriodo, dtpIni,
                                 New Label With {.Text = "al", .AutoSize = True}, dtpFin, btnDisegna})
         Controls.Add(chrTemp)
         Dim ris As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
@@ -43,6 +45,7 @@ Public Class FrmTempEst
         AddHandler txtEps.Validated, Sub() Imposta(Sub() tempEst.Eps = ZenvozoUtil.Val(txtEps.Text))
         AddHandler chkPig.Click, Sub() Imposta(Sub() tempEst.Bpig = If(chkPig.Checked, CByte(1), CByte(0)))
         AddHandler chkIrr.Click, Sub() Imposta(Sub() tempEst.Birr = chkIrr.Checked)
+        AddHandler chkPeriodo.Click, Sub() Imposta(Sub() tempEst.BclimaAnno = If(chkPeriodo.Checked, CByte(1), CByte(0)))
         AddHandler btnDisegna.Click, Sub() Imposta(Sub() Return)
         AddHandler btnColore.Click, AddressOf ScegliColore
     End Sub
@@ -60,6 +63,8 @@ Public Class FrmTempEst
         txtEps.Text = tempEst.Eps.ToString("0.00")
         chkPig.Checked = tempEst.Bpig = 1
         chkIrr.Checked = tempEst.Birr
+        chkPeriodo.Checked = tempEst.BclimaAnno = 1
+        dtpIni.Enabled = chkPeriodo.Checked : dtpFin.Enabled = chkPeriodo.Checked
         lblRis.Text = $"Fattore di attenuazione fa = {tempEst.Fa:0.00}     Sfasamento φ = {Fix(tempEst.Phi)} h {60 * (tempEst.Phi - Fix(tempEst.Phi)):0}'     " &
                       $"Calore entrante Q = {tempEst.Qtot:0.000} kWh/m²"
         tempEst.Disegna(chrTemp, dtpIni.Value.Date, dtpFin.Value.Date)

@@ -8,13 +8,13 @@ Public Class AlberoTests
 
     Public Sub New()
         Ambiente.Prepara()
-        modPan.Prog.Clima.ID = 10
         messaggi = ChiudiMessaggi()
         frm = Global.Pan.My.MyProject.Forms.FrmMainPan
         frm.Show()
         ' Il caricamento apre come progetto la riga di comando del processo di prova, poi la pagina
         ' dei dati di progetto.
         Attendi(5000, Function() frm.MdiChildren.Any(Function(f) f.Visible))
+        modPan.Prog.Clima.ID = 10
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -63,6 +63,23 @@ Public Class AlberoTests
                       "Sfasamento e attenuazione", "Tempo di asciugatura", "Relazione"}, nd.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
     End Sub
 
+    ''' <summary>La pagina del rischio muffa dà la verifica della condensa superficiale della relazione (BcondSup), sopra e sotto Rmin.</summary>
+    <Fact>
+    Public Sub RischioMuffaVerificaComeLaRelazione()
+        Dim nd = CostruisciParete()
+        Dim par = modPan.Prog.Pareti(0)
+        Dim verifiche As New List(Of String)
+        For Each togli In {0, 2}
+            par.materiali.RemoveRange(0, togli) ' poi il solo intonaco: R 0,19 m²K/W
+            par.CalcU()
+            Seleziona(nd)
+            Dim muffa = DirectCast(Seleziona(nd.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Rischio muffa")), FrmFattTemp)
+            Assert.Equal(SetComparisonResult(If(par.BcondSup, 0, 1)).Item1.ToString, muffa.lblConfr1Rmin100.Text)
+            verifiche.Add(muffa.lblConfr1Rmin100.Text)
+        Next
+        Assert.Equal({SetComparisonResult(1).Item1.ToString, SetComparisonResult(0).Item1.ToString}, verifiche)
+    End Sub
+
     <Fact>
     Public Sub ClimaMensileRaggiungeStruttureENodi()
         Dim nd = CostruisciParete()
@@ -90,6 +107,13 @@ Public Class AlberoTests
         Assert.StartsWith("Tempo di asciugatura", asciug.lblTempo.Text)
         Dim sfas = DirectCast(pagina("Sfasamento e attenuazione"), FrmTempEst)
         Assert.Contains($"fa = {modPan.Prog.Pareti(0).ParInerz.FaEst:0.00}", sfas.lblRis.Text)
+        ' Il giorno di progetto (25 ore), poi con "Periodo dal" i giorni dal 15 al 21 luglio più quello dopo.
+        Dim punti = Function() Tutti(sfas).OfType(Of DataVisualization.Charting.Chart).Single.Series(0).Points.Count
+        Assert.Equal(25, punti())
+        GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(Tutti(sfas).OfType(Of CheckBox).Single(Function(c) c.Text = "Periodo dal"), {EventArgs.Empty})
+        Assert.Equal(1, modPan.Prog.Pareti(0).CondEsterne.BclimaAnno)
+        Assert.Equal(8 * 24, punti())
     End Sub
 
     <Fact>

@@ -2,8 +2,8 @@ Imports System.Data.SQLite
 
 ''' <summary>Modello della parete: U (UNI EN ISO 6946), parametri dinamici (UNI EN ISO 13786), terreno (UNI EN ISO 13370), copia e archivio utente.</summary>
 Public Class ModelloPareteTests
-    Private Shared Function Mat(cat As String, s As Double, l As Double, rho As Double, c As Double) As ClsMateriale
-        Return New ClsMateriale With {.cat = cat, .Descr = cat & s, .Spess = s, .Lambda = l, .Rho = rho, .C = c, .Mu = 10}
+    Private Shared Function Mat(cat As String, s As Double, l As Double, rho As Double, c As Double, Optional mu As Double = 10) As ClsMateriale
+        Return New ClsMateriale With {.cat = cat, .Descr = cat & s, .Spess = s, .Lambda = l, .Rho = rho, .C = c, .Mu = mu}
     End Function
 
     ''' <summary>Mattone 12 cm, intercapedine non ventilata 5 cm, mattone 8 cm, parete verticale verso l'esterno.</summary>
@@ -61,6 +61,43 @@ Public Class ModelloPareteTests
         Assert.Equal(5, t.B, 6)
         Assert.Equal(4.3, t.Pavimento.D, 6)
         Assert.Equal(0.3074, t.U(-1), 4)
+    End Sub
+
+    <Fact>
+    Public Sub Parete_di_piano_interrato()
+        ' Argilla λ 1,5, z 2,5 m, pavimento U 0,8: dt = 0,3 + 1,5/0,8 = 2,175; parete U 0,25: dw = 6.
+        ' dt < dw resta dt: U = 2·1,5/(π·2,5)·(1 + 0,5·2,175/(2,175+2,5))·ln(2,5/6+1) = 0,1640
+        Dim t As New ClsTerra With {.TipoTerr = 1}
+        t.Muri.Add(New ClsElemTerra With {.P = 40, .Z = 2.5, .Spess = 0.3, .U = 0.25})
+        t.Pavimento.Area = 100
+        t.Pavimento.U = 0.8
+        t.CalcLs()
+        Assert.Equal(0.164, t.U(1), 4)
+    End Sub
+
+    ''' <summary>
+    ''' Telaio in legno senza freno al vapore, Belluno (gennaio 0 °C, 480 Pa): dall'esterno OSB 1,5 cm
+    ''' (μ 200, Sd 3 m), lana minerale 16 cm (μ 1), cartongesso 1,25 cm (μ 10). Sull'OSB, dietro 0,155
+    ''' dei 4,34 m²K/W, θ ≈ 0,036·20 ≈ 0,7 °C e psat ≈ 645 Pa: dall'interno (oltre 1000 Pa, Sd 0,29 m)
+    ''' arriva più vapore, (1000 - 645)/0,29, di quanto ne esca, (645 - 480)/3. Il metodo orario trova
+    ''' la condensa come quello mensile.
+    ''' </summary>
+    <Fact>
+    Public Sub Condensa_oraria_come_mensile()
+        Ambiente.Prepara()
+        modPan.Prog.Clima.ID = 18
+        Dim p As New ClsParetePan(modPan.Prog.Clima) With {.Descr = "Telaio in legno", .Orient = 1}
+        p.materiali.Add(Mat("LEG", 0.015, 0.13, 650, 1700, 200))
+        p.materiali.Add(Mat("ISO", 0.16, 0.04, 30, 1030, 1))
+        p.materiali.Add(Mat("GES", 0.0125, 0.25, 900, 1000))
+        p.CalcU()
+        p.VapOra.CalcCondAnno()
+        Assert.True(p.VapOra.bCond)
+        Assert.True(p.VapOra.interfacce(1).MaMax > 0.5)
+        modPan.Prog.Pareti.Add(p)
+        modPan.Prog.ApriClima(False)
+        p.Vap.CalcCond()
+        Assert.True(p.Vap.interfacce(1).MaMax > 0.5)
     End Sub
 
     <Fact>

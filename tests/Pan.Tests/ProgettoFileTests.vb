@@ -136,10 +136,14 @@ Public Class ProgettoFileTests
         Next
     End Sub
 
-    ''' <summary>Relazione della sola struttura esportata in RTF come fa il pulsante "Esporta RTF".</summary>
+    ''' <summary>
+    ''' Relazione della sola struttura esportata in RTF come fa il pulsante "Esporta RTF"; la finitura
+    ''' grigia di una struttura nuova (128,128,128) entra nella sezione dello sfasamento.
+    ''' </summary>
     <Fact>
     Public Sub RelazioneDiStrutturaInRtf()
         Dim pr = ProgettoProva()
+        pr.Pareti(1).SupEst.Colore = New ClsParetePan().SupEst.Colore
         Dim r = Relazione(Sub()
                               Using fs As New FrmSelRel With {.parete = pr.Pareti(1)}
                                   fs.ShowDialog()
@@ -149,7 +153,7 @@ Public Class ProgettoFileTests
         Call New RtfDocumentRenderer().Render(r.doc, f, "")
         Dim rtf = File.ReadAllText(f)
         Assert.StartsWith("{\rtf1", rtf)
-        For Each atteso In {"ANALISI SINGOLA STRUTTURA", pr.Pareti(1).Descr, pr.Pareti(1).U.ToString("0.000")}
+        For Each atteso In {"ANALISI SINGOLA STRUTTURA", pr.Pareti(1).Descr, pr.Pareti(1).U.ToString("0.000"), "Sfasamento e attenuazione", "RGB 128,128,128"}
             Assert.Contains(atteso, rtf)
         Next
         Assert.DoesNotContain(pr.Pareti(0).Descr, rtf)
