@@ -453,6 +453,7 @@ Public Class ClsClima
               Sub(DR)
                   Dim m As Integer = CInt(DR("mese"))
                   mTe(m) = Num(DR("Te")) : mPress(m) = Num(DR("P")) : mUrel(m) = Num(DR("UR")) / 100 : mVv(m) = Num(DR("Vv"))
+                  If mPress(m) <= 0 Then mPress(m) = mUrel(m) * PressSat(mTe(m))
                   For k As Integer = 0 To 8
                       mIrr(m, k) = Num(DR(NomiIrr(k))) * 24 / 1000
                   Next

@@ -97,6 +97,25 @@ Public Class ClsMatSost
         End Using
     End Sub
 
+    ''' <summary>Legge da cnn (l'archivio del materiale) le righe che Salva scrive per il materiale IDmat; senza righe restano i valori di partenza.</summary>
+    Friend Sub Apri(cnn As IDbConnection, IDmat As Integer)
+        Using cmd = Comando(cnn, "SELECT tipoUnitDich, valUnitDich, bAgg, bModuli, bIndicatori FROM matSost WHERE IDmat=@IDmat AND nr=0", IDmat)
+            Using DR = cmd.ExecuteReader
+                If Not DR.Read Then Exit Sub
+                TipoUnitDich = CByte(DR("tipoUnitDich")) : ValUnitDich = CDbl(DR("valUnitDich")) : Bagg = CInt(DR("bAgg")) = 1
+                Dim bMod As String = DR("bModuli").ToString, bInd As String = DR("bIndicatori").ToString
+                For i As Integer = 0 To Math.Min(bMod.Length, Bmoduli.Length) - 1 : Bmoduli(i) = CByte(CStr(bMod(i))) : Next
+                For i As Integer = 0 To Math.Min(bInd.Length, Bindicatori.Length) - 1 : Bindicatori(i) = CByte(CStr(bInd(i))) : Next
+            End Using
+            cmd.CommandText = "SELECT indicatore, modulo, valore FROM matSostVal WHERE IDmat=@IDmat AND nr=0"
+            Using DR = cmd.ExecuteReader
+                While DR.Read
+                    Valori(CInt(DR("indicatore")), CInt(DR("modulo"))) = CDbl(DR("valore"))
+                End While
+            End Using
+        End Using
+    End Sub
+
     Public Function Clone() As ClsMatSost
         Dim cp As ClsMatSost = MemberwiseClone()
         cp.Bmoduli = Bmoduli.ToArray

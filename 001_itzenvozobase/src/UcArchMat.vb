@@ -44,7 +44,8 @@ Public Class UcArchMat
             Controls.Add(New Label With {.Text = campi(i).etich, .Location = New Point(10, y + 3), .Size = New Size(180, 20)})
             Dim c As Control = If(i = 1, cboCat, New TextBox With {.Name = campi(i).nome})
             c.Location = New Point(195, y) : c.Size = New Size(If(i < 3, 390, 120), 24)
-            AddHandler c.TextChanged, AddressOf Campo_TextChanged
+            ' La scelta nella lista della categoria arriva con SelectedIndexChanged (Mono non dà TextChanged).
+            If c Is cboCat Then AddHandler cboCat.SelectedIndexChanged, AddressOf Campo_TextChanged Else AddHandler c.TextChanged, AddressOf Campo_TextChanged
             Controls.Add(c)
         Next
         If connUte.State <> ConnectionState.Open Then ApriConnUte()
@@ -119,6 +120,7 @@ Public Class UcArchMat
             m.Apri(DR)
         End Using
         m.bUte = If(rbtUte.Checked, 1, 0)
+        m.DatiSost.Apri(If(rbtUte.Checked, CType(connUte, IDbConnection), conn), m.ID)
         Return m
     End Function
 

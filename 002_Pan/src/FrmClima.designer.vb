@@ -384,7 +384,6 @@ Partial Class FrmClima
         'RbtClimaUte
         '
         Me.RbtClimaUte.AutoSize = True
-        Me.RbtClimaUte.Enabled = False
         Me.RbtClimaUte.Location = New System.Drawing.Point(16, 66)
         Me.RbtClimaUte.Name = "RbtClimaUte"
         Me.RbtClimaUte.Size = New System.Drawing.Size(118, 17)

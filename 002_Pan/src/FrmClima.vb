@@ -112,7 +112,7 @@ Public Class FrmClima
             If Not String.IsNullOrEmpty(.Sigla) Then
                 cboProv.SelectedIndex = cboProv.FindString(.Sigla.Trim)
                 cboComune.SelectedValue = .ID
-                cboProv2.SelectedItem = cboProv2.FindString(.Sigla)
+                cboProv2.SelectedIndex = cboProv2.FindString(.SiglaRif)
             End If
 
         End With

@@ -49,9 +49,15 @@ Public Class FrmImporta
     Private Sub CaricaItem()
         cmd.CommandText = "SELECT * FROM ponti ORDER BY ID"
         dtItem = New DataTable
-        Using DR = cmd.ExecuteReader
-            dtItem.Load(DR)
-        End Using
+        Try
+            Using DR = cmd.ExecuteReader
+                dtItem.Load(DR)
+            End Using
+        Catch ex As Exception
+            MessageBox.Show("Nessun elemento importabile")
+            Close()
+            Exit Sub
+        End Try
         For Each r As DataRow In dtItem.Rows
             grdImp.Rows.Add(True, r("tipo").ToString, r("descr").ToString)
         Next

@@ -233,7 +233,8 @@ Public Class FrmMatSost
     Private Sub BtnSalva_Click(sender As Object, e As EventArgs) Handles BtnSalva.Click
         With mat
             ' Marks the material as the user's own before writing it to the "materiali" table
-            ' through the user connection.
+            ' through the user connection; one from the main archive goes in as a new material.
+            If .bUte <> 1 Then .ID = 0
             .bUte = 1
             .azienda = "UTE"
             .Salva(ZenvozoIO.connUte, "materiali")

@@ -138,12 +138,13 @@ Public Class FrmPareti
                                            parete.Descr = txtDescr.Text
                                            Aggiorna()
                                        End Sub
+        ' Le caselle mostrano Rs arrotondate: si riscrivono solo se l'utente le ha cambiate.
         AddHandler txtRsi.Validated, Sub()
-                                         parete.Rsi = ZenvozoUtil.Val(txtRsi.Text)
+                                         If txtRsi.Modified Then parete.Rsi = ZenvozoUtil.Val(txtRsi.Text)
                                          Aggiorna()
                                      End Sub
         AddHandler txtRse.Validated, Sub()
-                                         parete.Rse = ZenvozoUtil.Val(txtRse.Text)
+                                         If txtRse.Modified Then parete.Rse = ZenvozoUtil.Val(txtRse.Text)
                                          Aggiorna()
                                      End Sub
         AddHandler btnTerra.Click, Sub()
@@ -183,10 +184,13 @@ Public Class FrmPareti
         btnTerra.Enabled = parete.BsupE = TipoAmb.SpazioContr OrElse parete.BsupE = TipoAmb.SolaioSosp
         lblColore.Text = $"{parete.SupEst.nome} α = {parete.SupEst.AlphaEq:0.00}"
         lblColore.BackColor = parete.SupEst.Colore
+        ' Lo strato corrente resta tale dopo la riscrittura della griglia.
+        Dim corr As Integer = If(grdStrati.CurrentRow Is Nothing, -1, grdStrati.CurrentRow.Index)
         grdStrati.Rows.Clear()
         For Each m In parete.materiali
             grdStrati.Rows.Add(m.cat, m.Descr, (m.Spess * 100).ToString("0.0#"), m.Lambda, m.Rho, m.C, If(m.Mu < 0, "var.", m.Mu.ToString), m.Res.ToString("0.000"))
         Next
+        If corr >= 0 AndAlso corr < grdStrati.Rows.Count Then grdStrati.CurrentCell = grdStrati.Rows(corr).Cells(1)
         lblRis.Text = $"U = {parete.U:0.000} W/m²K     Yie = {parete.Yie:0.000} W/m²K     s = {parete.Spess:0.000} m     Ms = {parete.MassaSupInt:0} kg/m²"
         ' The nodes are rewritten only when what they show changes: rewriting them removes the
         ' selected node, and the tree then opens another page.

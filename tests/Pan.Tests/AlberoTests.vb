@@ -80,6 +80,35 @@ Public Class AlberoTests
         Assert.Equal({SetComparisonResult(1).Item1.ToString, SetComparisonResult(0).Item1.ToString}, verifiche)
     End Sub
 
+    ''' <summary>
+    ''' Nell'editor lasciare le caselle senza cambiarle non riscrive le Rs arrotondate a due decimali;
+    ''' dopo la modifica di uno spessore lo strato aggiunto va dopo quello modificato.
+    ''' </summary>
+    <Fact>
+    Public Sub EditorCambiaSoloCioCheLUtenteCambia()
+        Dim nd = CostruisciParete()
+        Dim par = modPan.Prog.Pareti(0)
+        par.Rsi = 0.13778
+        Seleziona(frm.TrvProg.Nodes(0))
+        Dim pag = Seleziona(nd)
+        Dim u = par.U
+        For Each t In Tutti(pag).OfType(Of TextBox)
+            GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t, {EventArgs.Empty})
+        Next
+        Assert.Equal(0.13778, par.Rsi)
+        Assert.Equal(u, par.U)
+        Dim grd = Tutti(pag).OfType(Of DataGridView).Single(Function(g) g.Visible)
+        grd.CurrentCell = grd.Rows(1).Cells(2)
+        grd.BeginEdit(True)
+        grd.EditingControl.Text = "15"
+        grd.EndEdit()
+        Application.DoEvents()
+        Assert.Equal(0.15, par.materiali(1).Spess, 6)
+        Dim m = Materiale(2, 0.01)
+        DirectCast(pag, FrmPareti).InserisciStrato(m)
+        Assert.Same(m, par.materiali(2))
+    End Sub
+
     <Fact>
     Public Sub ClimaMensileRaggiungeStruttureENodi()
         Dim nd = CostruisciParete()
@@ -125,6 +154,11 @@ Public Class AlberoTests
         Attendi(700)
         Assert.Equal("Roma", modPan.Prog.Clima.Comune)
         Assert.Equal(modPan.Prog.Clima.Te(1), CDbl(pag.UcClima1.grdIrr.Rows(0).Cells(0).Value), 1)
+        ' La provincia di riferimento scelta resta quella mostrata alla riapertura della pagina.
+        pag.cboProv2.SelectedIndex = pag.cboProv2.FindString("NA")
+        Seleziona(frm.TrvProg.Nodes(0).Nodes("ndClimaInt"))
+        pag = DirectCast(Seleziona(frm.TrvProg.Nodes(0).Nodes("ndClimaEst")), FrmClima)
+        Assert.Equal(("NA", "NA - NAPOLI"), (modPan.Prog.Clima.SiglaRif, pag.cboProv2.Text))
     End Sub
 
     <Fact>

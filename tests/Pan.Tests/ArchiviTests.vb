@@ -205,11 +205,45 @@ Public Class ArchiviTests
             Dim uc = f.UcArchMat1
             Premi(uc, "btnNuovo")
             uc.Controls("txtDescr").Text = "Laterizio igrometrico"
+            Dim cat = DirectCast(uc.Controls("cboCat"), ComboBox)
+            cat.SelectedIndex = cat.FindString("MUR")
             f.BtnIgro.PerformClick()
             Premi(uc, "btnSalva")
-            Assert.Equal("Laterizio igrometrico", uc.materiale.Descr)
+            Assert.Equal(("Laterizio igrometrico", "MUR"), (uc.materiale.Descr, uc.materiale.cat))
             Assert.Equal({1.0, 16, 0.5, 0.02}, {uc.materiale.CarDina.Bdina, uc.materiale.CarDina.Tipo, uc.materiale.CarDina.LambdaD, uc.materiale.CarDina.W50})
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Dati LCA: quelli dell'archivio principale si leggono col materiale (EPS, GWP 66); un materiale
+    ''' dell'archivio principale salvato da FrmMatSost entra nell'archivio utente come nuovo, lasciando
+    ''' com'è il materiale utente con lo stesso ID, e riaperto ha i dati LCA salvati.
+    ''' </summary>
+    <Fact>
+    Public Sub DatiLcaSalvatiConIlMateriale()
+        Ambiente.Prepara()
+        Dim apri = Function(princ As Boolean, ID As Integer) As ClsMateriale
+                       Using f As New FrmArchMat
+                           f.Show()
+                           DirectCast(Tutti(f.UcArchMat1).First(Function(c) c.Name = If(princ, "rbtPrinc", "rbtUte")), RadioButton).Checked = True
+                           Dim grd = DirectCast(Tutti(f.UcArchMat1).First(Function(c) c.Name = "grdMat"), DataGridView)
+                           grd.CurrentCell = grd.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(DirectCast(r.DataBoundItem, DataRowView)("ID")) = ID).Cells("descr")
+                           Return f.UcArchMat1.materiale.Clone
+                       End Using
+                   End Function
+        Assert.Equal(66, apri(True, 50).DatiSost.Valori(0, 0))
+        Dim mat = apri(True, 2)
+        mat.DatiSost.Valori(0, 0) = 12.5 : mat.DatiSost.TipoUnitDich = 3 : mat.DatiSost.Bmoduli(4) = 1
+        Using t = Rispondi(AddressOf Messaggi), f As New FrmMatSost With {.mat = mat}
+            f.Show()
+            Premi(f, "BtnSalva")
+        End Using
+        Using cmd As New SQLiteCommand("SELECT descr FROM materiali WHERE ID=2 AND nr=0", ZenvozoIO.connUte)
+            Assert.Equal("Pannello in argilla con PCM (fusione 25 °C)", cmd.ExecuteScalar)
+        End Using
+        Dim letto = apri(False, mat.ID)
+        Assert.Equal(mat.Descr, letto.Descr)
+        Assert.Equal({12.5, 3, 1}, {letto.DatiSost.Valori(0, 0), letto.DatiSost.TipoUnitDich, letto.DatiSost.Bmoduli(4)})
     End Sub
 
     <Fact>

@@ -72,8 +72,11 @@ Public Class ArchivioClimaTests
         Assert.Equal("Milano", c.Comune) : Assert.Equal("E", c.Zc) : Assert.Equal(1.7, c.Te(1), 3) : Assert.Equal(590, c.Press(1), 3)
     End Sub
 
-    <Fact>
-    Public Sub ImportaFoglioERilegge()
+    ''' <summary>Senza la colonna della pressione, Pv = UR·psat(Te): marzo 6 °C, 70 % -> 0,7·935 = 654 Pa.</summary>
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub ImportaFoglioERilegge(conP As Boolean)
         ' Un foglio Excel con temperatura, pressione e umidità mensili, importato da FrmImportaExcel.
         Dim f = ZenvozoIO.percorsoDb & ".xlsx"
         Using wb As New ClosedXML.Excel.XLWorkbook
@@ -91,7 +94,7 @@ Public Class ArchivioClimaTests
         Using frm As New FrmImportaExcel With {.Tag = f}
             frm.Show()
             frm.CboFogli.SelectedIndex = 0
-            For Each r In {(0, "A"), (13, "B"), (14, "C")}
+            For Each r In {(0, "A"), (13, "B"), (14, "C")}.Where(Function(x) conP OrElse x.Item2 <> "B")
                 frm.GrdDati.Rows(r.Item1).Cells(0).Value = True
                 frm.GrdDati.Rows(r.Item1).Cells(2).Value = r.Item2
             Next
@@ -100,6 +103,6 @@ Public Class ArchivioClimaTests
         End Using
         Dim l As New ClsClima With {.IndNorma = -1}
         l.ID = ZenvozoIO.Prog.Clima.ID
-        Assert.Equal("Prova Excel", l.Comune) : Assert.Equal(6, l.Te(3), 3) : Assert.Equal(800, l.Press(3), 3)
+        Assert.Equal("Prova Excel", l.Comune) : Assert.Equal(6, l.Te(3), 3) : Assert.Equal(If(conP, 800, 0.7 * PressSat(6)), l.Press(3), 3)
     End Sub
 End Class

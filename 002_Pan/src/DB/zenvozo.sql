@@ -228,8 +228,9 @@ INSERT INTO indicatoriLCA (ID,sigla,descr,unita) VALUES
 (4,'POCP','Potenziale di formazione di ozono fotochimico','kg NMVOC eq'),
 (5,'ADP-minerals','Esaurimento delle risorse abiotiche (minerali e metalli)','kg Sb eq'),
 (6,'ADP-fossil','Esaurimento delle risorse abiotiche (fossili)','MJ'),
-(7,'PENRT','Energia primaria non rinnovabile totale','MJ'),
-(8,'PERT','Energia primaria rinnovabile totale','MJ');
+(7,'PERT','Energia primaria rinnovabile totale','MJ'),
+(8,'PENRT','Energia primaria non rinnovabile totale','MJ'),
+(9,'FW','Uso netto di acqua dolce','m3');
 CREATE TABLE matSost (IDmat INTEGER NOT NULL, nr INTEGER NOT NULL DEFAULT 0, tipoUnitDich INTEGER DEFAULT 2, valUnitDich REAL DEFAULT 1,
   bAgg INTEGER DEFAULT 0, bModuli TEXT DEFAULT '', bIndicatori TEXT DEFAULT '');
 CREATE TABLE matSostVal (IDmat INTEGER NOT NULL, nr INTEGER NOT NULL DEFAULT 0, indicatore INTEGER NOT NULL, modulo INTEGER NOT NULL, valore REAL NOT NULL);
@@ -239,14 +240,14 @@ INSERT INTO matSost (IDmat,tipoUnitDich,valUnitDich,bModuli,bIndicatori) VALUES
 (56,2,1,'1000000000000000000','111111111');
 INSERT INTO matSostVal (IDmat,indicatore,modulo,valore) VALUES
 (50,0,0,66),
-(50,7,0,1900),
-(50,8,0,40),
+(50,8,0,1900),
+(50,7,0,40),
 (54,0,0,130),
-(54,7,0,1600),
-(54,8,0,60),
+(54,8,0,1600),
+(54,7,0,60),
 (56,0,0,-180),
-(56,7,0,900),
-(56,8,0,2900);
+(56,8,0,900),
+(56,7,0,2900);
 -- proposed (ClsCarDina): moisture-dependent data of a material, curve in Wmis|Dws|Dww|MuMis|LambdaMis|Sd
 CREATE TABLE carDina (IDmat INTEGER NOT NULL, nr INTEGER NOT NULL DEFAULT 0, Bdina INTEGER DEFAULT 0, Tipo INTEGER DEFAULT 0,
   TipoUM INTEGER DEFAULT 1, Ft REAL DEFAULT 0, Fw REAL DEFAULT 0, W100 REAL DEFAULT 0, Wrif REAL DEFAULT 0, UrRif REAL DEFAULT 0.5,
