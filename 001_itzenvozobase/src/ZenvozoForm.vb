@@ -13,7 +13,10 @@ Public NotInheritable Class ZenvozoForm
         ColControlli(frm.Controls)
     End Sub
 
-    ''' <summary>Intestazioni delle griglie nel colore del programma, in tutti i controlli annidati.</summary>
+    ''' <summary>
+    ''' Intestazioni delle griglie nel colore del programma, in tutti i controlli annidati; sotto Mono
+    ''' le griglie segnalano subito la spunta e la scelta nella lista (ModificaSubito).
+    ''' </summary>
     Public Shared Sub ColControlli(ctrls As Control.ControlCollection)
         For Each c As Control In ctrls
             Dim grd As DataGridView = TryCast(c, DataGridView)
@@ -21,9 +24,36 @@ Public NotInheritable Class ZenvozoForm
                 grd.EnableHeadersVisualStyles = False
                 grd.ColumnHeadersDefaultCellStyle.BackColor = applCol.ColSfondo
                 grd.RowHeadersDefaultCellStyle.BackColor = applCol.ColSfondo
+                ModificaSubito(grd)
             End If
             ColControlli(c.Controls)
         Next
+    End Sub
+
+    ''' <summary>Indicatore interno della cella sporca della griglia di Mono; in .NET non c'è.</summary>
+    Private Shared ReadOnly cellaSporca As Reflection.FieldInfo = GetType(DataGridView).GetField("isCurrentCellDirty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+    ''' <summary>
+    ''' Mono non segna mai sporca la cella corrente e non solleva CurrentCellDirtyStateChanged: una
+    ''' spunta (CellContentClick) o una scelta nella lista della cella la lasciano in modifica fino al
+    ''' cambio di cella. Qui quei due gesti la segnano sporca e sollevano l'evento come in .NET, così i
+    ''' gestori CurrentCellDirtyStateChanged la confermano subito; confermata, torna non sporca.
+    ''' </summary>
+    Private Shared Sub ModificaSubito(grd As DataGridView)
+        If cellaSporca Is Nothing Then Exit Sub
+        Dim sporca As EventHandler = Sub()
+                                         If Not grd.IsCurrentCellInEditMode Then Exit Sub
+                                         cellaSporca.SetValue(grd, True)
+                                         GetType(DataGridView).GetMethod("OnCurrentCellDirtyStateChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {EventArgs.Empty})
+                                         cellaSporca.SetValue(grd, False)
+                                     End Sub
+        AddHandler grd.CellContentClick, Sub(s, e) If TypeOf grd.CurrentCell Is DataGridViewCheckBoxCell Then sporca(s, e)
+        AddHandler grd.EditingControlShowing, Sub(s, e)
+                                                  Dim cbo = TryCast(e.Control, ComboBox)
+                                                  If cbo Is Nothing Then Exit Sub
+                                                  RemoveHandler cbo.SelectionChangeCommitted, sporca
+                                                  AddHandler cbo.SelectionChangeCommitted, sporca
+                                              End Sub
     End Sub
 
     ''' <summary>Pagina figlia della finestra principale: senza bordi, ancorata in alto a sinistra.</summary>

@@ -98,6 +98,42 @@ Public Class ArchiviTests
         End Using
     End Sub
 
+    ''' <summary>Clic sulla cella come lo tratta la griglia: pulsante premuto, clic, pulsante rilasciato.</summary>
+    Private Shared Sub Clic(grd As DataGridView, col As Integer, riga As Integer)
+        Dim r = grd.GetCellDisplayRectangle(col, riga, False)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each m In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {e})
+        Next
+    End Sub
+
+    ''' <summary>Una sola spunta nell'archivio strutture (UNI/TR 11552) abilita Apri e apre quella struttura nel progetto.</summary>
+    <Fact>
+    Public Sub UnaSpuntaApreLaStruttura()
+        Ambiente.Prepara()
+        Dim frm = Global.Pan.My.MyProject.Forms.FrmMainPan
+        Dim descr As String = Nothing, abilitati As Boolean
+        Using t = Rispondi(AddressOf Messaggi,
+                           Function(f)
+                               If f.GetType IsNot GetType(FrmApriPar) Then Return False
+                               Dim ap = DirectCast(f, FrmApriPar)
+                               ap.rbtDBtr.Checked = True
+                               Clic(ap.grdPar, ap.grdPar.Columns("colChk").Index, 1)
+                               descr = ap.grdPar.Rows(1).Cells(0).Value
+                               abilitati = ap.btnApri.Enabled AndAlso ap.btnElim.Enabled
+                               If abilitati Then ap.btnApri.PerformClick() Else ap.Close()
+                               Return True
+                           End Function)
+            frm.Show()
+            frm.ArchivioStruttureToolStripMenuItem.PerformClick()
+        End Using
+        Assert.True(abilitati)
+        Assert.Equal({descr}, modPan.Prog.Pareti.Select(Function(p) p.Descr))
+        Using t = Rispondi(AddressOf Messaggi)
+            frm.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub SalvaArchRispettaLeRisposte()
         Ambiente.Prepara()
