@@ -422,7 +422,7 @@ Public Class FrmImportaDB
                 par.Add("@epsInt", DbType.Double)
 
                 ' inserisce solo le righe che hanno nr < 1
-                For Each row As DataRow In dt.AsEnumerable().Where(Function(r) CInt(r("nr")) < 1 AndAlso Convert.ToBoolean(r("chk")))
+                For Each row As DataRow In dt.AsEnumerable().Where(Function(r) Not IsDBNull(r("nr")) AndAlso CInt(r("nr")) < 1 AndAlso Convert.ToBoolean(r("chk")))
 
                     ' Prende il valore ID della riga corrente
                     Dim cId As Integer = CInt(row("ID"))
