@@ -27,13 +27,16 @@ Public Class FrmRtfRep
             rendererA4.RenderDocument()
             ' This .pdf path is a different file from the one GetTempFileName created, so Save
             ' writes a new file.
-            Dim out As String = Path.GetTempFileName.Replace(".tmp", ".pdf")
+            Dim tmpFile As String = Path.GetTempFileName
+            Dim out As String = tmpFile.Replace(".tmp", ".pdf")
             rendererA4.PdfDocument.Save(out)
-            view.Document = PdfDocument.Load(out)
+            view.Document = PdfDocument.Load(New MemoryStream(File.ReadAllBytes(out)))
+            File.Delete(out)
+            File.Delete(tmpFile)
             txtPag.Text = "1"
             lblPagTot.Text = $"/{view.Document.PageCount}"
             RemovePrint()
-            ' Every 300 ms the page box is refreshed from the viewer, so it follows pages reached
+            ' Every 300 ms, unless it has focus, the page box is refreshed from the viewer, so it follows pages reached
             ' by scrolling in the viewer.
             Timer1.Interval = 300
             Timer1.Start()
@@ -122,7 +125,7 @@ Public Class FrmRtfRep
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        If Not view Is Nothing AndAlso Not view.Document Is Nothing Then
+        If Not view Is Nothing AndAlso Not view.Document Is Nothing AndAlso Not txtPag.Focused Then
             txtPag.Text = $"{view.Renderer.Page + 1}"
         End If
     End Sub
@@ -131,6 +134,7 @@ Public Class FrmRtfRep
     Private Sub FrmRtfRep_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' CallChiudi is optional and is skipped when unset.
         CallChiudi?.Invoke()
+        view.Document?.Dispose()
         Dispose()
     End Sub
 

@@ -1,23 +1,39 @@
-' Stand-in for PdfiumViewer (native pdfium is not available under Mono): PdfDocument.Load reads the page count with PDFsharp; PdfViewer shows one page at a time, drawn by poppler's pdftoppm (a blank numbered page when pdftoppm is missing).
+' Stand-in for PdfiumViewer (native pdfium is not available under Mono): PdfDocument.Load reads the page count with PDFsharp (a stream is kept in a temporary file until Dispose); PdfViewer shows one page at a time, drawn by poppler's pdftoppm (a blank numbered page when pdftoppm is missing).
 Imports System.Diagnostics
 Imports System.IO
 
 Public Interface IPdfDocument
+    Inherits IDisposable
     ReadOnly Property PageCount As Integer
 End Interface
 
 Public Class PdfDocument
     Implements IPdfDocument
     Friend ReadOnly Path As String
+    Private ReadOnly mOwnFile As Boolean
     Public ReadOnly Property PageCount As Integer Implements IPdfDocument.PageCount
-    Private Sub New(path As String, pageCount As Integer)
-        Me.Path = path : Me.PageCount = pageCount
+    Private Sub New(path As String, pageCount As Integer, ownFile As Boolean)
+        Me.Path = path : Me.PageCount = pageCount : mOwnFile = ownFile
     End Sub
     Public Shared Function Load(path As String) As IPdfDocument
+        Return Load(path, False)
+    End Function
+    ''' <summary>The stream's bytes are kept in a temporary file of this document until Dispose.</summary>
+    Public Shared Function Load(stream As Stream) As IPdfDocument
+        Dim copy = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "pdfdoc" & Guid.NewGuid.ToString("N") & ".pdf")
+        Using f = File.Create(copy)
+            stream.CopyTo(f)
+        End Using
+        Return Load(copy, True)
+    End Function
+    Private Shared Function Load(path As String, ownFile As Boolean) As IPdfDocument
         Using d = PdfSharp.Pdf.IO.PdfReader.Open(path, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
-            Return New PdfDocument(path, d.PageCount)
+            Return New PdfDocument(path, d.PageCount, ownFile)
         End Using
     End Function
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If mOwnFile Then File.Delete(Path)
+    End Sub
 End Class
 
 ''' <summary>A scrolling panel showing page Page (0-based, kept within the document) of the viewer's document.</summary>
