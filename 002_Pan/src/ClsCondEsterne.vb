@@ -36,6 +36,8 @@ Public Class ClsCondEsterne
             .BTskyMis = mBTskyMis
             .Tsky = mTsky
             .BPhiSky = mBPhiSky
+            .BVventOra = mBVventOra
+            .DeltaTsky = Me.DeltaTsky
             .NrStepUte = mNrStepUte
             ' With NrStepUte = 0 nothing is copied and the clone keeps one-slot arrays.
             For i As Integer = 1 To mNrStepUte
@@ -110,7 +112,13 @@ Public Class ClsCondEsterne
         Loop
         Rs.Close()
         ' Numero step
-        If mBclimaUte = 1 Then mNrStep = mNrStepUte
+        If mBclimaUte = 1 Then
+            mNrStep = mNrStepUte
+        ElseIf mBclimaAnno = 1 Then
+            mNrStep = 8760
+        Else
+            mNrStep = 24
+        End If
     End Sub
     Public Sub Apri(cnn As SQLiteConnection, IDpar As Integer)
         Dim Rs As SQLiteDataReader
@@ -173,7 +181,13 @@ Public Class ClsCondEsterne
         Loop
         Rs.Close()
         ' Numero step
-        If mBclimaUte = 1 Then mNrStep = mNrStepUte
+        If mBclimaUte = 1 Then
+            mNrStep = mNrStepUte
+        ElseIf mBclimaAnno = 1 Then
+            mNrStep = 8760
+        Else
+            mNrStep = 24
+        End If
     End Sub
     ''' <summary>
     ''' Only inserts. Any rows already stored for IDpar are left as they are.
