@@ -117,15 +117,15 @@ Public Class ClsElFinD1
             mKp(0, 0) = mhpe(Index) + deltaAria / (mMu(1) * mDeltaX(1))
         End If
         If Bcapill = 1 Then
-            mKp(0, 0) = mhpe(Index) + deltaAria / (mMu(1) * mDeltaX(1)) + mDw(1) * mDWphi(1) / PressSat(T0(1) * mDeltaX(1))
-            mKp(0, 1) = -deltaAria / (mMu(1) * mDeltaX(1)) + mDw(1) * mDWphi(1) / PressSat(T0(1) * mDeltaX(1))
+            mKp(0, 0) = mhpe(Index) + deltaAria / (mMu(1) * mDeltaX(1)) + mDw(1) * mDWphi(1) / (PressSat(T0(1)) * mDeltaX(1))
+            mKp(0, 1) = -deltaAria / (mMu(1) * mDeltaX(1)) - mDw(1) * mDWphi(1) / (PressSat(T0(1)) * mDeltaX(1))
             For k = 1 To mNx - 1
-                mKp(k, k) = deltaAria / (mMu(k) * mDeltaX(k)) + deltaAria / (mMu(k + 1) * mDeltaX(k + 1)) + mDw(k) * mDWphi(k) / PressSat(T0(k) * mDeltaX(k)) + +mDw(k + 1) * mDWphi(k + 1) / PressSat(T0(k + 1) * mDeltaX(k + 1))
-                mKp(k, k - 1) = -deltaAria / (mMu(k) * mDeltaX(k)) - mDw(k) * mDWphi(k) / PressSat(T0(k) * mDeltaX(k))
-                mKp(k, k + 1) = -deltaAria / (mMu(k + 1) * mDeltaX(k + 1)) - mDw(k + 1) * mDWphi(k + 1) / PressSat(T0(k + 1) * mDeltaX(k + 1))
+                mKp(k, k) = deltaAria / (mMu(k) * mDeltaX(k)) + deltaAria / (mMu(k + 1) * mDeltaX(k + 1)) + mDw(k) * mDWphi(k) / (PressSat(T0(k)) * mDeltaX(k)) + +mDw(k + 1) * mDWphi(k + 1) / (PressSat(T0(k + 1)) * mDeltaX(k + 1))
+                mKp(k, k - 1) = -deltaAria / (mMu(k) * mDeltaX(k)) - mDw(k) * mDWphi(k) / (PressSat(T0(k)) * mDeltaX(k))
+                mKp(k, k + 1) = -deltaAria / (mMu(k + 1) * mDeltaX(k + 1)) - mDw(k + 1) * mDWphi(k + 1) / (PressSat(T0(k + 1)) * mDeltaX(k + 1))
             Next
-            mKp(mNx, mNx) = mhpi + deltaAria / (mMu(mNx) * mDeltaX(mNx)) + mDw(mNx) * mDWphi(mNx) / PressSat(T0(mNx) * mDeltaX(mNx))
-            mKp(mNx, mNx - 1) = -deltaAria / (mMu(mNx) * mDeltaX(mNx)) - mDw(mNx) * mDWphi(mNx) / PressSat(T0(mNx) * mDeltaX(mNx))
+            mKp(mNx, mNx) = mhpi + deltaAria / (mMu(mNx) * mDeltaX(mNx)) + mDw(mNx) * mDWphi(mNx) / (PressSat(T0(mNx)) * mDeltaX(mNx))
+            mKp(mNx, mNx - 1) = -deltaAria / (mMu(mNx) * mDeltaX(mNx)) - mDw(mNx) * mDWphi(mNx) / (PressSat(T0(mNx)) * mDeltaX(mNx))
 
         End If
 
@@ -263,7 +263,7 @@ Public Class ClsElFinD1
     ''' </summary>
     Private Sub ImpostaPe()
         Dim a, k As Integer
-        ReDim mPe(mNt), mhpe(mNt)
+        ReDim mPe(Math.Max(mNt, 8760 * mNanni)), mhpe(Math.Max(mNt, 8760 * mNanni))
         For a = 0 To mNanni - 1 ' x gestire i m anni non gestito in Pan x condens interst
             If BVventOra = 1 Then
                 For k = 0 To 8760
@@ -311,14 +311,14 @@ Public Class ClsElFinD1
                             mPi(an * 8760 + i) = mPe(an * 8760 + i) + DeltaP
                         Next
                     Case 1
-                        For i = 0 To mNt
+                        For i = 0 To 8760
                             mPi(an * 8760 + i) = PressSat(mTi(an * 8760 + i)) * mParete.CondSup.PhiI / 100
 
                         Next
                     Case 2
                         Dim RicAria As Double
                         RicAria = mParete.CondSup.RicAria
-                        For i = 0 To mNt
+                        For i = 0 To 8760
                             ' With Nconst 0 the air change rate varies linearly with Te.
                             If mParete.CondSup.Nconst = 0 Then
                                 RicAria = mParete.CondSup.RicAria0 + mParete.CondSup.RicAria1 * mTe(i)
@@ -439,8 +439,9 @@ Public Class ClsElFinD1
                 For i = 1 To mNt
                     For k = 0 To mNx
                         P0(k) = mT(i - 1, k)
+                        P2(k) = mP(0, k)
                     Next
-                    P0 = PassoT(i, i - 1, P0, T2)
+                    P0 = PassoT(i, i - 1, P0, P2)
                     For k = 0 To mNx
                         mT(i, k) = P0(k)
                     Next
@@ -886,7 +887,7 @@ Public Class ClsElFinD1
         Dim matk As New ClsMateriale
         For k = 1 To mNx
             If pcm(k) > 0 Then
-                matk = mParete.materiali(pcm(k))
+                matk = mParete.materiali(pcm(k) - 1)
                 ' indTcp and Tcp1 persist across calls and nodes, so the bracket search starts
                 ' from the last position found and walks up or down from there.
                 If indTcp = 0 Then Tcp1 = matk.Tcp(1)
@@ -1180,14 +1181,17 @@ Public Class ClsElFinD1
         Ris(mMatT, B1, T2)
         If IDpcm > 0 Then
             PassoPCM(Index)
+            For k = 0 To mNx
+                T2(k) = mT(Index, k)
+            Next
         End If
 
         Return T2
     End Function
     ''' <summary>
     ''' Repeats the PCM capacity update and the solve until the largest change at any node is below
-    ''' 0.01, writing each pass straight into mT(Index). It reads row Index − 1, so Index must be at
-    ''' least 1.
+    ''' 0.01, writing each pass straight into mT(Index). It reads row Index − 1, or row mNt when
+    ''' Index is 0.
     ''' </summary>
     Private Sub PassoPCM(ByVal Index As Integer)
         Dim er As Double
@@ -1199,9 +1203,9 @@ Public Class ClsElFinD1
             ScriviMatPcm(Index)
 
             For k = 0 To mNx
-                T0(k) = mT(Index - 1, k)
+                T0(k) = mT(If(Index = 0, mNt, Index - 1), k)
             Next
-            ProdMatVett(mMatT, T0, B)
+            ProdMatVett(mMt, T0, B)
             B(0) += mDeltaT * mBt(1, 0)
             B(mNx) += mDeltaT * mBt(1, mNx)
             Ris(mMatT, B, T0)
