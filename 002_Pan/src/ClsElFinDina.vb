@@ -159,8 +159,8 @@ Public Class ClsElFinDina
 			Else
 				DDW = mDww(1)
 			End If
-			mKw(0, 0) = DDW * mDWphi(1) / PressSat(T0(1) * mDeltaX(1))
-			mKw(0, 1) = -DDW * mDWphi(1) / PressSat(T0(1) * mDeltaX(1))
+			mKw(0, 0) = DDW * mDWphi(1) / (PressSat(T0(1)) * mDeltaX(1))
+			mKw(0, 1) = -DDW * mDWphi(1) / (PressSat(T0(1)) * mDeltaX(1))
 			For K = 1 To mNx - 1
 				If mW(Index, K) = mW(Index0, K) Then
 					DDW = 0
@@ -176,9 +176,9 @@ Public Class ClsElFinDina
 				Else
 					PhiW = mDww(K + 1)
 				End If
-				mKw(K, K) = DDW * mDWphi(K) / PressSat(T0(K) * mDeltaX(K)) + PhiW * mDWphi(K + 1) / PressSat(T0(K + 1) * mDeltaX(K + 1))
-				mKw(K, K - 1) = -DDW * mDWphi(K) / PressSat(T0(K) * mDeltaX(K))
-				mKw(K, K + 1) = -PhiW * mDWphi(K + 1) / PressSat(T0(K + 1) * mDeltaX(K + 1))
+				mKw(K, K) = DDW * mDWphi(K) / (PressSat(T0(K)) * mDeltaX(K)) + PhiW * mDWphi(K + 1) / (PressSat(T0(K + 1)) * mDeltaX(K + 1))
+				mKw(K, K - 1) = -DDW * mDWphi(K) / (PressSat(T0(K)) * mDeltaX(K))
+				mKw(K, K + 1) = -PhiW * mDWphi(K + 1) / (PressSat(T0(K + 1)) * mDeltaX(K + 1))
 			Next
 			'CONDIZIONE AL BORDO
 			If mW(Index, mNx) = mW(Index0, mNx) Then
@@ -188,8 +188,8 @@ Public Class ClsElFinDina
 			Else
 				DDW = mDww(mNx)
 			End If
-			mKw(mNx, mNx) = DDW * mDWphi(mNx) / PressSat(T0(mNx) * mDeltaX(mNx))
-			mKw(mNx, mNx - 1) = -DDW * mDWphi(mNx) / PressSat(T0(mNx) * mDeltaX(mNx))
+			mKw(mNx, mNx) = DDW * mDWphi(mNx) / (PressSat(T0(mNx)) * mDeltaX(mNx))
+			mKw(mNx, mNx - 1) = -DDW * mDWphi(mNx) / (PressSat(T0(mNx)) * mDeltaX(mNx))
 
 		End If
 	End Sub
@@ -386,18 +386,19 @@ Public Class ClsElFinDina
 		ReDim mhpe(mNt)
 		Dim OraIni As Integer
 		For K As Integer = 0 To mNanni - 1
+			Dim Imax As Integer = Math.Min(8760, mNt - 8760 * K)
 			If BVventOra = 1 Then
-				For i As Integer = 0 To 8760
+				For i As Integer = 0 To Imax
 					mhpe(8760 * K + i) = deltaAria * (67 + 90 * Prog.ClimaOra.VventOra(i))
 				Next
 			Else
 
-				For i As Integer = 0 To 8760
+				For i As Integer = 0 To Imax
 					mhpe(8760 * K + i) = deltaAria * (67 + 90 * Vvent)
 				Next
 			End If
 			OraIni = 0
-			For i As Integer = 0 To 8760
+			For i As Integer = 0 To Imax
 				mPe(8760 * K + i) = Prog.ClimaOra.PressOra(OraIni)
 				OraIni += 1
 			Next
@@ -443,12 +444,12 @@ Public Class ClsElFinDina
 							mPi(K * 8760 + i) = mPe(K * 8760 + i) + DeltaPV 'pressione di vapore interna oraria
 						Next
 					Case 1
-						For i As Integer = 0 To mNt
+						For i As Integer = 0 To 8760
 							mPi(K * 8760 + i) = PressSat(mTi(K * 8760 + i)) * mParete.CondSup.PhiI / 100
 						Next
 					Case 2
 						Dim RicAria As Double = mParete.CondSup.RicAria
-						For i As Integer = 0 To mNt
+						For i As Integer = 0 To 8760
 							If mParete.CondSup.Nconst = 0 Then
 								RicAria = mParete.CondSup.RicAria0 + mParete.CondSup.RicAria1 * mTe(i)
 							End If
@@ -550,7 +551,7 @@ Public Class ClsElFinDina
 		ReDim mP(mNt, mNx)
 		ReDim mFlusso(mNt, mNx + 1)
 		ReDim mUc(mNt, mNx + 1)
-		' Re-created on every run because CalcEnergia only adds into mUm.
+		' Re-created on every run; CalcEnergia also clears it before averaging.
 		ReDim mUm(mNx + 1)
 
 		ImpostaTe() 'imposta il vettore mTe
@@ -946,6 +947,7 @@ Public Class ClsElFinDina
 				End If
 				mNt = 8760 * mNanni
 				mDeltaT = 3600
+				mRseM = 0.0
 				For K As Integer = 0 To mNanni - 1
 					For i As Integer = 0 To 8760
 						mTe(8760 * K + i) = Prog.ClimaOra.TeOra(i)  ' dati SAP 4 valori come UNI-TS
@@ -1097,7 +1099,7 @@ Public Class ClsElFinDina
 		Dim Mat As New ClsMateriale
 		For K As Integer = 1 To mNx
 			If pcm(K) > 0 Then ' verifica se il materiale e' pcm Se e' minore o uguale a zero non e' pcm
-				Mat = mParete.materiali(pcm(K))
+				Mat = mParete.materiali(pcm(K) - 1)
 				If indTcp = 0 Then
 					Tcp1 = Mat.Tcp(1)
 				End If
@@ -1568,6 +1570,7 @@ Public Class ClsElFinDina
 			mUmax = 0.0
 			mUmin = 0.0
 			Dim n(mNx + 1) As Integer
+			ReDim mUm(mNx + 1)
 			For i As Integer = Iini To iFin
 				If mFlusso(i, 0) > 0 Then
 					mQeIn += mDeltaT * mFlusso(i, 0) / 1000
@@ -1797,9 +1800,11 @@ Public Class ClsElFinDina
 			Return mDataIni
 		End Get
 		Set(ByVal value As Date)
-			' Recomputed so that mNini always matches the current start date.
+			' In yearly mode, mNini is recomputed to match the current start date.
 			mDataIni = value
-			mNini = DataToOra(mDataIni) - 24 'la prima ora è il dicembre dell'anno precedente
+			If TipoClima = 1 Then
+				mNini = DataToOra(mDataIni) - 24 'la prima ora è il dicembre dell'anno precedente
+			End If
 		End Set
 	End Property
 	Default Public ReadOnly Property Flusso(ByVal indT As Integer, ByVal indX As Integer) As Double
