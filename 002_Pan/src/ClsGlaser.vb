@@ -460,7 +460,9 @@ Public Class ClsGlaser
                             ' Press and PressS are stored by calendar month, hence iT rather than
                             ' i. ur is a percentage, matching the 80 used when slicing.
                             Dim ur As Double = 100 * interfacce(j).Press(iT) / interfacce(j).PressS(iT)
-                            x(j) = mParete.materiali(interfacce(j).indMat - 1).SdVar(ur)
+                            Dim matV As ClsMateriale = mParete.materiali(interfacce(j).indMat - 1)
+                            ' Each slice takes its share of the layer's Sd, as in InitInterf.
+                            x(j) = matV.SdVar(ur) * interfacce(j).spess / matV.Spess
                             interfacce(j).Sd = x(j)
                         End If
                     Next
@@ -651,9 +653,9 @@ Public Class ClsGlaser
         chart.Series.ToList.ForEach(Sub(serie As DataVisualization.Charting.Series)
                                         serie.Points.Clear()
                                     End Sub)
-        Dim mTot As Double = 0
+        Dim mTot As Double = Enumerable.Take(Parete.materiali, CInt(Parete.Bvent)).Sum(Function(m) m.Spess)
         ' Points sit at the cumulative thickness at the end of each slice; entry 0 has zero
-        ' thickness, so the first point is at 0.
+        ' thickness, so the first point is at the thickness of the layers left out.
         For Each interf As ClsInterfaccia In interfacce
             mTot += interf.spess
             chart.Series.Item("serieTemp").Points.AddXY(mTot * 100, interf.Temp(Index))
@@ -709,7 +711,7 @@ Public Class ClsGlaser
         For Each interf As ClsInterfaccia In interfacce.Skip(1).Take(interfacce.Count - 1).Where(Function(x As ClsInterfaccia) x.bCond)
             Dim Index As Integer = interfacce.IndexOf(interf)
             Dim Name As String
-            If Index = 1 Then
+            If Index = 0 Then
                 Name = "Superficie esterna"
             ElseIf Index = interfacce.Count - 1 Then
                 Name = "Superficie interna"
@@ -1085,6 +1087,7 @@ Public Class ClsGlaser
                 sfy = (y + sfy0 - bmdrop.Height) / 2
                 tv = itf.MaMax / MaMax
                 gr.DrawImage(bmdrop, sfx, sfy)
+                bmdrop.Dispose()
             Else
                 gr.DrawLine(Pens.Black, x, y, sfx0, sfy0)
             End If
@@ -1095,6 +1098,7 @@ Public Class ClsGlaser
         gr.Flush()
         pic.Image = bmp
         gr.Dispose()
+        fnt.Dispose()
     End Sub
 
     ''' <summary>
@@ -1123,6 +1127,7 @@ Public Class ClsGlaser
             gr.Flush()
             pic.Image = bmp
             gr.Dispose()
+            pnw.Dispose()
         End If
     End Sub
 
