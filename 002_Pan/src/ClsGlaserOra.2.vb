@@ -71,7 +71,7 @@ Public Class ClsGlaserOra
     ' Solar gain raises the outdoor temperature by bRad*Alpha*Rad*Rse before the profile is built.
     te += ClimaOra.bRad * Parete.SupEst.Alpha * ClimaOra.RadOra(Index) * (Parete.Rse)
     Dim press = ClimaOra.PressOra(Index)
-    Dim pressInt = condInt.Press(te, press, bRisc)
+    Dim pressInt = condInt.Press(ClimaOra.TeOra(Index), press, bRisc)
     interf = interfacce(0)
     interf.Temp(Index) = te + interfacce(0).Res * (tInt - te) * Parete.U
     interf.Press(Index) = ClimaOra.PressOra(Index)
@@ -372,13 +372,14 @@ Public Class ClsGlaserOra
       Next
     End If
     Draw.Flush()
+    Draw.Dispose()
 
     Return bmp
   End Function
   Private Function tInt(ByVal i As Integer) As Double
-    Return condInt.Temp(ClimaOra.TeOra(i), ClimaOra.Brisc(i))
+    Return condInt.Temp(ClimaOra.TeOra(i), ClimaOra.Brisc(Max(i - 1, 0) \ 24 + 1))
   End Function
   Private Function urInt(ByVal i As Integer) As Double
-    Return condInt.Ur(tInt(i), condInt.Press(ClimaOra.TeOra(i), ClimaOra.PressOra(i), ClimaOra.Brisc(i)))
+    Return condInt.Ur(tInt(i), condInt.Press(ClimaOra.TeOra(i), ClimaOra.PressOra(i), ClimaOra.Brisc(Max(i - 1, 0) \ 24 + 1)))
   End Function
 End Class
