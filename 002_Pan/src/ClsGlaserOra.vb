@@ -84,7 +84,7 @@ Public Class ClsGlaserOra
         ' The outdoor temperature is raised by absorbed radiation times the external surface
         ' resistance, scaled by bRad.
         mTIni += Clima.bRad * Parete.SupEst.Alpha * Clima.RadOra(Index) * Parete.Rse
-        Pvi = condInt.Press(mTIni, Clima.PressOra(Index), bRisc)
+        Pvi = condInt.Press(Clima.TeOra(Index), Clima.PressOra(Index), bRisc)
 
         prInterf = interfacce(0)
         ' Temperatures change linearly with cumulative resistance. Each interface adds Res times U
@@ -378,8 +378,8 @@ Public Class ClsGlaserOra
                 ' drawing skips it.
                 vCond = Enumerable.Repeat(Of Double)(Double.NaN, 8760).ToArray
             Case interfacce.Count + 1
-                vTe = Enumerable.Range(0, 8760).Select(Function(i) condInt.Temp(Clima.TeOra(i), Clima.Brisc(i))).ToArray
-                vUr = Enumerable.Range(0, 8760).Select(Function(i) condInt.Ur(condInt.Temp(Clima.TeOra(i), Clima.Brisc(i)), condInt.Press(Clima.TeOra(i), Clima.PressOra(i), Clima.Brisc(i)))).ToArray
+                vTe = Enumerable.Range(0, 8760).Select(Function(i) condInt.Temp(Clima.TeOra(i), Clima.Brisc((i - 1) \ 24 + 1))).ToArray
+                vUr = Enumerable.Range(0, 8760).Select(Function(i) condInt.Ur(condInt.Temp(Clima.TeOra(i), Clima.Brisc((i - 1) \ 24 + 1)), condInt.Press(Clima.TeOra(i), Clima.PressOra(i), Clima.Brisc((i - 1) \ 24 + 1)))).ToArray
                 vCond = Enumerable.Repeat(Of Double)(Double.NaN, 8760).ToArray
             Case Else
                 With interfacce(indInterf - 1)
@@ -435,7 +435,7 @@ Public Class ClsGlaserOra
 
             For i = D.iIni + 1 To D.iFin
                 x1 = xI + D.dx
-                Dim brisc As Byte = Clima.Brisc(i)
+                Dim brisc As Byte = Clima.Brisc((i - 1) \ 24 + 1)
 
                 te = Clima.TeOra(i) + Clima.bRad * Parete.SupEst.Alpha * Clima.RadOra(i) * Parete.Rse
                 yT1 = D.bordoY + (maxTe - te) * D.scala(1)
@@ -448,6 +448,7 @@ Public Class ClsGlaserOra
             Next
         End If
         gr.Flush()
+        gr.Dispose()
 
         Return graf
     End Function
