@@ -1083,5 +1083,6 @@ Public Class ClsParetePan
             Catch
             End Try
         End Try
+        cmd.Dispose()
     End Sub
 End Class
