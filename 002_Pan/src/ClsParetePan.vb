@@ -1095,7 +1095,7 @@ Public Class ClsParetePan
     End Sub
     Public Overrides Sub Salva(cnn As SQLiteConnection, tabella As String, tabellaMat As String, ID As Integer, IDpar As Integer)
         MyBase.Salva(cnn, tabella, tabellaMat, ID, IDpar)
-        Dim Q As New SQLiteCommand("", cnn)
+        Using Q As New SQLiteCommand("", cnn)
         Try
             ' A failing UPDATE is taken to mean the column is missing: the column is added with
             ' default 0 and the update is retried. An error on the retry is shown to the user
@@ -1113,7 +1113,7 @@ Public Class ClsParetePan
             End Try
         End Try
         ' Same add-column-and-retry pattern for nota. The parameter is cleared before ALTER TABLE
-        ' and re-added for the retry. A second failure is ignored.
+        ' and re-added for the retry. A second failure is shown to the user.
         Try
             ' A Nothing note is stored as an empty string.
             Q.Parameters.AddWithValue("@nota", If(Nota, ""))
@@ -1127,8 +1127,10 @@ Public Class ClsParetePan
                 Q.Parameters.AddWithValue("@nota", If(Nota, ""))
                 Q.CommandText = $"UPDATE {tabella} SET nota=@nota WHERE ID={ID} AND IDpar={IDpar}"
                 Q.ExecuteNonQuery()
-            Catch
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         End Try
+        End Using
     End Sub
 End Class
