@@ -45,8 +45,8 @@ Public Class ClsSostenib
     Private Sub Apri(dr As IDataReader)
         Ti = dr!Ti
         Eta = dr!eta
-        ' This writes the field directly, so mCO2 and mPotCal keep their earlier values.
-        mIndCombust = dr!indCombust
+        ' This goes through the property, so mCO2 and mPotCal follow the stored index.
+        IndCombust = dr!indCombust
         OreRisc = dr!oreRisc
     End Sub
 
