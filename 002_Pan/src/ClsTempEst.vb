@@ -27,7 +27,11 @@ Public Class ClsTempEst
 			' When Alpha is being fitted, a new Eps changes the fit; otherwise only the
 			' temperatures are recomputed.
 			If BcalcAlpha = 1 Then
-				CalcAlphaRegr()
+				If BcalcEps = 1 Then
+					CalcAlphaEpsRegr()
+				Else
+					CalcAlphaRegr()
+				End If
 			Else
 				CalcTe(Alpha, Eps)
 			End If
@@ -301,7 +305,7 @@ Public Class ClsTempEst
 			m0 += qc(i) * qcnv(i)
 		Next i
 		' One-unknown least squares: Alpha = Σ qc·qcnv / Σ qc².
-		mAlphaRegr = m0 / m2
+		If m2 <> 0.0 Then mAlphaRegr = m0 / m2
 		CalcTe(mAlphaRegr, Eps)
 		Dim qua As Double = 0.0
 		For i = 1 To NrStepUte
@@ -460,6 +464,8 @@ Public Class ClsTempEst
 			ReDim Preserve mTsupInt(NrStep)
 			CalcTe(Alpha, Eps)
 		Else
+			ReDim Preserve mTsupEst(Max(NrStep, NrStepUte))
+			ReDim Preserve mTsupInt(NrStep)
 			If BcalcEps = 1 Then
 				CalcAlphaEpsRegr()
 			Else
@@ -520,7 +526,7 @@ Public Class ClsTempEst
 			mParete.CondEsterne.NrStepUte = value
 			' Resized before refitting, since the fit loops read mTsupEst from 1 to NrStepUte.
 			ReDim Preserve mAlphaC(NrStepUte)
-			ReDim Preserve mTsupEst(NrStepUte)
+			ReDim Preserve mTsupEst(Max(NrStepUte, NrStep))
 			If BcalcAlpha = 1 Then
 				If mParete.CondEsterne.BcalcEps = 1 Then
 					CalcAlphaEpsRegr()
@@ -748,8 +754,8 @@ Public Class ClsTempEst
 			'
 			With chart.ChartAreas(0)
 				' Axis limits snap outward to multiples of 10: −3.2 and 27.5 give −10 and 30.
-				.AxisY.Minimum = Math.Floor(Enumerable.Range(0, NrStep - 1).Min(Function(i) TsupEst(i)) / 10) * 10
-				.AxisY.Maximum = Math.Ceiling(Enumerable.Range(0, NrStep - 1).Max(Function(i) TsupEst(i)) / 10) * 10
+				.AxisY.Minimum = Math.Floor(Enumerable.Range(0, NrStep).Min(Function(i) TsupEst(i)) / 10) * 10
+				.AxisY.Maximum = Math.Ceiling(Enumerable.Range(0, NrStep).Max(Function(i) TsupEst(i)) / 10) * 10
 				With .AxisX
 					.Minimum = dtini.ToOADate
 					.Maximum = dtFin.AddDays(1).ToOADate
