@@ -117,7 +117,7 @@ Public Class FrmApriPar
         End With
         rs.Close()
 
-        If nrRec >= iIni + nRec Then
+        If nrRec > iIni + nRec Then
             btnSucc.Enabled = True
             iFin = iIni + nRec
         Else
@@ -198,6 +198,7 @@ Public Class FrmApriPar
         Dim cmd As SQLiteCommand
         Dim ID As Integer
 
+        If bDB = 1 Then Exit Sub
         If MsgBox("Eliminare gli elementi selezionati?", MsgBoxStyle.YesNo, "Elimina") = MsgBoxResult.No Then
             Exit Sub
         End If
