@@ -89,6 +89,7 @@ Public Class FrmCarDinaMat
 
             Me.cboMat.SelectedIndex = CarDina.Tipo - 1
             Me.txtFt.Text = Ft.ToString
+            CarDina.Ft = Ft
             Me.txtFw.Text = Fw.ToString
             Me.txtUrRif.Text = (UrRif * 100).ToString
             Me.txtW100.Text = W100.ToString
@@ -98,6 +99,7 @@ Public Class FrmCarDinaMat
             CarDina.UrProg = UrProg
             Me.txtLambdaD.Text = CarDina.LambdaD.ToString("0.####")
         Else
+            ScaricaDati()
             CaricaDati()
         End If
     End Sub
@@ -213,7 +215,10 @@ Public Class FrmCarDinaMat
                 Exit Sub
         End Select
 
-        If X Is Nothing OrElse X.Length = 0 Then Exit Sub
+        If X Is Nothing OrElse X.Length = 0 Then
+            DisegnaMis()
+            Exit Sub
+        End If
 
         ' Rows are created up front, and ScriviDato fills them using 1-based indexes.
         GrdDati.Rows.Add(X.Length)
@@ -255,7 +260,7 @@ Public Class FrmCarDinaMat
         ' at the water content that Wmis gives for UrRif. The declared value comes from the table
         ' itself, which is why txtLambdaD is read-only in this mode.
         If TipoDato = 5 Or TipoDato = 6 Then
-            lblLambdaP.Text = CarDina.LambdaMis.V(CarDina.Tprog, CarDina.Wmis.V(CarDina.UrRif)).ToString("0.####")
+            lblLambdaP.Text = CarDina.LambdaMis.V(CarDina.Tprog, CarDina.Wmis.V(CarDina.UrRif * 100)).ToString("0.####")
             txtLambdaD.Text = CarDina.LambdaMis.VxRif.ToString("0.####")
         End If
 
