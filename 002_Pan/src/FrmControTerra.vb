@@ -38,9 +38,11 @@ Public Class FrmControTerra
             Dim lambda As Double = .Terra.Lambda
             ' Setting SelectedIndex runs CboTerra_SelectedIndexChanged, which writes TipoTerr back
             ' (index + 1) and rewrites the lambda box. That is why lambda is read first and
-            ' written again on the next line.
+            ' written back to the model and the box afterwards.
             cboTerra.SelectedIndex = .TipoTerr - 1
+            .Terra.Lambda = lambda
             txtLambdaTerra.Text = lambda.ToString
+            ScriviRis()
             txtArea.Text = CType(.Pavimento, ClsPareteTermica).Area.ToString
             txtP.Text = .P.ToString
             txtZ.Text = .Z.ToString
