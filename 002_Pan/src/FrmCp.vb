@@ -8,6 +8,7 @@ Public Class FrmCp
 
     Dim IDcurva As Integer
     Dim calSpec As New List(Of (T As Double, Cp As Double, CpDec As Double))
+    Dim matSel As ClsMateriale
 
     Private Sub FrmCp_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If bUte Then
@@ -15,7 +16,8 @@ Public Class FrmCp
         Else
             rbtPcmPred.Checked = True
         End If
-        If mat IsNot Nothing Then
+        If mat IsNot Nothing AndAlso mat IsNot matSel Then
+            matSel = mat
             lblDescr.Text = mat.Descr
             ' Items are matched by description text, and the first match wins.
             For Each cmb In cboPcm.Items
@@ -36,6 +38,11 @@ Public Class FrmCp
             pnlTasti.Visible = False
             grpCurve.Visible = False
         End If
+    End Sub
+
+    Private Sub FrmCp_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' The next opening reloads the curve, even for the same material.
+        matSel = Nothing
     End Sub
 
     Public Sub New()
@@ -111,7 +118,7 @@ Public Class FrmCp
 
     Private Sub AggiornaTabella()
         With grdCp.Rows
-            If .Count > 1 Then
+            If .Count > 0 Then
                 .Clear()
             End If
             If calSpec.Any Then
@@ -144,13 +151,22 @@ Public Class FrmCp
         Dim BordoG As Integer = 30
         ' The old image is cleared before the single-temperature check, so a curve with one
         ' distinct T leaves the chart blank.
+        Dim oldImg As Image = picCp.Image
         picCp.Image = Nothing
+        If oldImg IsNot Nothing Then oldImg.Dispose()
         Dim passo, dX, dY As Single
         ' calcolo coeff. scala
         Dim minT As Double = calSpec(0).T, maxT As Double = calSpec(calSpec.Count - 1).T, minCp As Double, maxCp As Double
         ' The first and last T are the range only because the list is sorted. If they are equal,
         ' dX would divide by zero.
         If minT = maxT Then     ' un unico valore
+            g.Dispose()
+            bmp.Dispose()
+            bkBrush.Dispose()
+            XYpen.Dispose()
+            curvaAsc.Dispose()
+            curvaDisc.Dispose()
+            fnt.Dispose()
             Exit Sub
         Else
             minCp = calSpec(0).Cp
@@ -226,6 +242,9 @@ Public Class FrmCp
 
         XYpen.Dispose()
         fnt.Dispose()
+        bkBrush.Dispose()
+        curvaAsc.Dispose()
+        curvaDisc.Dispose()
     End Sub
 
     Private Sub FrmCp_Resize(sender As Object, e As EventArgs) Handles Me.Resize
@@ -241,12 +260,14 @@ Public Class FrmCp
             ' new-entry row is never read.
             For n = 1 To .Count - 1
                 Dim T As Double, Cp As Double, CpDec As Double
-                If .Item(n - 1).Cells(0).Value IsNot Nothing AndAlso .Item(n - 1).Cells(1).Value IsNot Nothing Then
+                If Convert.ToString(.Item(n - 1).Cells(0).Value) <> "" AndAlso Convert.ToString(.Item(n - 1).Cells(1).Value) <> "" Then
                     T = ZenvozoUtil.Val(.Item(n - 1).Cells(0).Value.ToString)
                     Cp = ZenvozoUtil.Val(.Item(n - 1).Cells(1).Value.ToString)
                     CpDec = If(.Item(n - 1).Cells(2).Value Is Nothing, Cp, ZenvozoUtil.Val(.Item(n - 1).Cells(2).Value.ToString))
                     ' A zero descending Cp counts as missing and takes the ascending value.
                     If CpDec = 0 Then CpDec = Cp
+                Else
+                    Continue For
                 End If
                 If Not calSpec.Any Then
                     calSpec.Add((T, Cp, CpDec))
@@ -327,12 +348,13 @@ Public Class FrmCp
 
     Private Sub LeggiFileTesto(fileName As String)
         Dim val(2) As String
-        Dim txt As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(fileName)
+        Using txt As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(fileName)
         calSpec = New List(Of (T As Double, Cp As Double, CpDec As Double))
         Do While Not txt.EndOfStream
             ' Fields are separated by semicolons. Each kept line needs at least three fields.
             val = txt.ReadLine.Split(";"c)
-            ' Lines whose Cp is zero are skipped. Rows are taken in file order, with no sorting or
+            If val.Length < 3 Then Continue Do
+            ' Lines whose Cp is zero are skipped. Rows are sorted by T after reading, with no
             ' duplicate check.
             If ZenvozoUtil.Val(val(1)) <> 0 Then
                 Dim T As Double = ZenvozoUtil.Val(val(0))
@@ -341,6 +363,8 @@ Public Class FrmCp
                 calSpec.Add((T, Cp, CpDec))
             End If
         Loop
+        End Using
+        calSpec.Sort(Function(a, b) a.T.CompareTo(b.T))
         AggiornaTabella()
         Grafico()
     End Sub
