@@ -85,7 +85,7 @@ Public Class FrmDatiEdif
 
     Private Sub ChkDetr_VisibleChanged(sender As Object, e As EventArgs) Handles ChkDetr.VisibleChanged
         ' Unchecking here also clears Prog.Bdetr and hides row 2, through ChkDetr_CheckedChanged.
-        If Not ChkDetr.Visible Then ChkDetr.Checked = 0
+        If Not ((Prog.DestUsoIsPriv = 1 AndAlso Prog.TipoInterv > 1) And Prog.TipoInterv < 5) Then ChkDetr.Checked = 0
     End Sub
     Private Sub ChkDetr_CheckedChanged(sender As Object, e As EventArgs) Handles ChkDetr.CheckedChanged
         Prog.Bdetr = ChkDetr.Checked
