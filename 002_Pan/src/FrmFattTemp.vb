@@ -30,6 +30,8 @@ Public Class FrmFattTemp
             Else
                 rbtNtemp.Checked = True
             End If
+            pnlNcost.Visible = (.Nconst = 1)
+            pnlNtemp.Visible = Not (.Nconst = 1)
 
             ' Picks the mode radio whose Tag equals TipoCalcSup. OfType skips btnStandard, which
             ' sits in the same frame. First throws if TipoCalcSup has no matching Tag from 0 to 2.
@@ -80,6 +82,7 @@ Public Class FrmFattTemp
         Dim iCol As Integer
         Dim iRow As Integer
         Dim b As Byte
+        parete.VerCondSup()
         PnlFrsi.Visible = False
         With grdFattTemp
             ' iCol runs over months 1 to 12. The CondSup arrays use the month number, and grid
@@ -152,8 +155,7 @@ Public Class FrmFattTemp
 
         End With
 
-        ' The labels below are read after VerCondSup. The grid above is filled before it.
-        parete.VerCondSup()
+        ' The labels below and the grid above are both filled after VerCondSup.
         lblMese100.Text = ZenvozoUtil.Mese(parete.CondSup.IndMese100)
         lblMese80.Text = ZenvozoUtil.Mese(parete.CondSup.IndMese80)
         ' A negative resistance, or no critical month, is shown as "---".
