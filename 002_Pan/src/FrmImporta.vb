@@ -178,6 +178,7 @@ Public Class FrmImporta
         dgMRc.Clear()
         lstAzienda.Clear()
         grdImp.Columns(1).Visible = True
+        Try
         While rGd.Read
             dgMRc.Add()
             ' The header cell holds the source ID. The import reads it back as idRow.
@@ -194,8 +195,10 @@ Public Class FrmImporta
             ' The import uses them for the replace prompt and the delete.
             If Not lstAzienda.Contains(rGd("azienda").ToString.ToUpper()) Then lstAzienda.Add(rGd("azienda").ToString.ToUpper())
         End While
+        Finally
+            rGd.Close()
+        End Try
         dgMRc = Nothing
-        rGd.Close()
     End Sub
 
     Private Sub CaricaCol()
@@ -369,7 +372,7 @@ Public Class FrmImporta
             daDest.Fill(dtDest, "colDest")
             If dtDest.Tables(0).Select(String.Format("azienda='{0}'", nome)).Any Then
                 If MessageBox.Show(String.Format("Il database contiene già colori {0}, sostituire?", lstAzienda.FirstOrDefault), "Importa", MessageBoxButtons.OKCancel) = DialogResult.Cancel Then Exit Sub
-                commDest = New SQLiteCommand("DELETE FROM RGBalpha WHERE azienda=@azienda", ZenvozoIO.connUte)
+                commDest = New SQLiteCommand("DELETE FROM RGBalpha WHERE UPPER(azienda)=@azienda", ZenvozoIO.connUte)
                 commDest.Parameters.AddWithValue("@azienda", lstAzienda.FirstOrDefault)
                 commDest.ExecuteNonQuery()
                 commDest.Parameters.Clear()
