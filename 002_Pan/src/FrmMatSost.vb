@@ -227,6 +227,7 @@ Public Class FrmMatSost
 
     Private Sub BntNuovo_Click(sender As Object, E As EventArgs) Handles BtnNuovo.Click
         sos = New ClsMatSost
+        mat.DatiSost = sos
         Carica()
     End Sub
 
