@@ -42,9 +42,10 @@ Public Class FrmMuVar
             ReDim ur(.Rows.Count - 2)
             ReDim sd(.Rows.Count - 2)
             For i As Integer = 0 To ur.Length - 1
-                ur(i) = it.zenvozo.base.ZenvozoUtil.Val(.Rows(i).Cells(0).Value.ToString)
-                sd(i) = it.zenvozo.base.ZenvozoUtil.Val(.Rows(i).Cells(1).Value.ToString)
+                ur(i) = it.zenvozo.base.ZenvozoUtil.Val(Convert.ToString(.Rows(i).Cells(0).Value))
+                sd(i) = it.zenvozo.base.ZenvozoUtil.Val(Convert.ToString(.Rows(i).Cells(1).Value))
             Next
+            Array.Sort(ur, sd)
         End With
         Close()
     End Sub
