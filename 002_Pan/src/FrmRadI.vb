@@ -51,7 +51,7 @@ Public Class FrmRadI
   Private Sub DtpFinVis_ValueChanged(sender As Object, e As EventArgs) Handles DtpFinVis.ValueChanged
 
     DataFinVis = DtpFinVis.Value
-    Disegna()
+    BtnVisual_Click(sender, e)
 
   End Sub
 
@@ -133,8 +133,13 @@ Public Class FrmRadI
     Disegna()
   End Sub
 
-  Private Sub FrmRad_MaximizedBoundsChanged(sender As Object, e As EventArgs) Handles Me.MaximizedBoundsChanged
-    Disegna()
+  Private LastWinState As FormWindowState
+
+  Private Sub FrmRad_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    If Me.WindowState <> LastWinState Then
+      LastWinState = Me.WindowState
+      If Me.WindowState <> FormWindowState.Minimized Then Disegna()
+    End If
   End Sub
 
   Private Sub RbtGrafTemp_CheckedChanged(sender As Object, e As EventArgs) Handles RbtGrafTemp.CheckedChanged
