@@ -1091,6 +1091,7 @@ Public Class FrmRtfRep
         sec.AddParagraph("Verifica condensa interstiziale oraria", "Heading4")
 
         Dim infoDir As String = My.Computer.FileSystem.SpecialDirectories.Temp
+        Dim indP As Integer = Prog.Pareti.IndexOf(parete)
 
         Dim gvo As New ClsGlaserOra(parete, Prog.Clima)
         With gvo.condInt
@@ -1106,9 +1107,9 @@ Public Class FrmRtfRep
         End With
         ' Must run before any DisegnaTempUr or DisegnaCondensa call.
         gvo.CalcCondAnno()
-        gvo.DisegnaTempUr(1, 0, 0, 650, 300).Save(infoDir & "\tempUr0.png", Imaging.ImageFormat.Jpeg)
+        gvo.DisegnaTempUr(1, 0, 0, 650, 300).Save(infoDir & "\tempUr0-" & indP & ".png", Imaging.ImageFormat.Png)
         With sec.AddParagraph
-            .AddImage(infoDir & "\tempUr0.png")
+            .AddImage(infoDir & "\tempUr0-" & indP & ".png")
             .Format.Alignment = ParagraphAlignment.Center
             .AddFormattedText(vbCrLf & "Superficie esterna", TextFormat.Italic)
         End With
@@ -1120,15 +1121,15 @@ Public Class FrmRtfRep
         For k As Integer = 2 To gvo.interfacce.Count - 1
             If gvo.interfacce(k - 1).bCond Then
                 cc += 1
-                gvo.DisegnaTempUr(k, 0, 0, 650, 300).Save(infoDir & "\tempUr" & CStr(k - 1) & ".png", Imaging.ImageFormat.Jpeg)
-                gvo.DisegnaCondensa(k, 0, 0, 650, 300).Save(infoDir & "\cond" & CStr(k - 1) & ".png", Imaging.ImageFormat.Jpeg)
+                gvo.DisegnaTempUr(k, 0, 0, 650, 300).Save(infoDir & "\tempUr" & CStr(k - 1) & "-" & indP & ".png", Imaging.ImageFormat.Png)
+                gvo.DisegnaCondensa(k, 0, 0, 650, 300).Save(infoDir & "\cond" & CStr(k - 1) & "-" & indP & ".png", Imaging.ImageFormat.Png)
                 With sec.AddParagraph
-                    .AddImage(infoDir & "\tempUr" & CStr(k - 1) & ".png")
+                    .AddImage(infoDir & "\tempUr" & CStr(k - 1) & "-" & indP & ".png")
                     .Format.Alignment = ParagraphAlignment.Center
                     .AddFormattedText(vbCrLf & "Interfaccia " & CStr(k - 1) & " - Temperatura e umidità relativa", TextFormat.Italic)
                 End With
                 With sec.AddParagraph
-                    .AddImage(infoDir & "\cond" & CStr(k - 1) & ".png")
+                    .AddImage(infoDir & "\cond" & CStr(k - 1) & "-" & indP & ".png")
                     .Format.Alignment = ParagraphAlignment.Center
                     .AddFormattedText(vbCrLf & "Interfaccia " & CStr(k - 1) & " - Condensa accumulata", TextFormat.Italic)
                 End With
@@ -1138,10 +1139,10 @@ Public Class FrmRtfRep
         Next
         ' The inner surface is position Count and is stored as tempUr(Count - 1), the file index
         ' following the k - 1 pattern above.
-        gvo.DisegnaTempUr(gvo.interfacce.Count, 0, 0, 650, 300).Save(infoDir & "\tempUr" & CStr(gvo.interfacce.Count - 1) & ".png", Imaging.ImageFormat.Jpeg)
+        gvo.DisegnaTempUr(gvo.interfacce.Count, 0, 0, 650, 300).Save(infoDir & "\tempUr" & CStr(gvo.interfacce.Count - 1) & "-" & indP & ".png", Imaging.ImageFormat.Png)
 
         With sec.AddParagraph
-            .AddImage(infoDir & "\tempUr" & CStr(gvo.interfacce.Count - 1) & ".png")
+            .AddImage(infoDir & "\tempUr" & CStr(gvo.interfacce.Count - 1) & "-" & indP & ".png")
             .Format.Alignment = ParagraphAlignment.Center
             .AddFormattedText(vbCrLf & "Superficie interna", TextFormat.Italic)
         End With
@@ -1203,7 +1204,7 @@ Public Class FrmRtfRep
                 ' MergeDown 3 makes the chart cell span all four rows (1.5 + 1.5 + 1.5 + 2 = 6.5
                 ' cm). The right-hand cells carry the captions.
                 .Cells(0).MergeDown = 3
-                Dim fTE As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\te.png"
+                Dim fTE As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\te" & Prog.Pareti.IndexOf(parete) & ".png"
                 GraficoTE(Nothing, t, fTE, 400, 250)
                 .Cells(0).AddParagraph.AddImage(fTE)
                 .Cells(1).VerticalAlignment = VerticalAlignment.Bottom
@@ -1272,7 +1273,7 @@ Public Class FrmRtfRep
             FrmAsciug.GrafCond(gl)
 
             sec.AddParagraph()
-            FrmAsciug.picCond.Image.Save(infoDir & "\asciug.png", Imaging.ImageFormat.Jpeg)
+            FrmAsciug.picCond.Image.Save(infoDir & "\asciug.png", Imaging.ImageFormat.Png)
             sec.AddParagraph.Format.Alignment = ParagraphAlignment.Center
             sec.LastParagraph.AddImage(infoDir & "\asciug.png")
             sec.AddParagraph()
@@ -1427,10 +1428,11 @@ Public Class FrmRtfRep
         Integer.TryParse(txtPag.Text, p)
         If p > view.PageCount Then
             ' Setting Text raises this handler again with PageCount, then execution resumes here
-            ' with the original p.
+            ' and p is clamped as well.
             txtPag.Text = view.PageCount.ToString
+            p = view.PageCount
         End If
-        view.Page = p
+        If p > 0 Then view.Page = p
     End Sub
 
     Private Sub BtnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click
