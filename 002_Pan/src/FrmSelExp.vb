@@ -52,13 +52,20 @@ Public Class FrmSelExp
     ''' <summary>
     ''' The caller's DataIni and DataFin become both pickers' limits and initial values.
     ''' </summary>
-    Private Sub FrmSelExp_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
-        DtpIni.MinDate = DataIni
-        DtpIni.MaxDate = DataFin
-        DtpIni.Value = DataIni
-        DtpFin.MinDate = DataIni
-        DtpFin.MaxDate = DataFin
-        DtpFin.Value = DataFin
+    Private Sub FrmSelExp_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
+        If Not Me.Visible Then Exit Sub
+        Dim ini As Date = DataIni
+        Dim fin As Date = DataFin
+        DtpIni.MinDate = DateTimePicker.MinimumDateTime
+        DtpIni.MaxDate = DateTimePicker.MaximumDateTime
+        DtpFin.MinDate = DateTimePicker.MinimumDateTime
+        DtpFin.MaxDate = DateTimePicker.MaximumDateTime
+        DtpIni.MinDate = ini
+        DtpIni.MaxDate = fin
+        DtpIni.Value = ini
+        DtpFin.MinDate = ini
+        DtpFin.MaxDate = fin
+        DtpFin.Value = fin
     End Sub
 
 End Class
