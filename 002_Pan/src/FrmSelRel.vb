@@ -2,6 +2,7 @@ Imports it.zenvozo.base
 
 Public Class FrmSelRel
     Public parete As ClsParetePan
+    Private bAttivato As Boolean
     Private Sub BtnAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnulla.Click
         Me.Close()
         FrmMainPan.TrvProg.SelectedNode = Nothing
@@ -34,7 +35,12 @@ Public Class FrmSelRel
         ' Aggiungere le eventuali istruzioni di inizializzazione dopo la chiamata a InitializeComponent().
         Prog.ColForm(Me)
     End Sub
+    Private Sub FrmSelRel_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Not Me.Visible Then bAttivato = False
+    End Sub
     Private Sub FrmSelRel_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        If bAttivato Then Exit Sub
+        bAttivato = True
         If Prog.Pareti.IndexOf(Me.parete) < 0 Then
             Me.ChkSelL10.Checked = False
             ' Setting False then True makes CheckedChanged fire even when the box is already
