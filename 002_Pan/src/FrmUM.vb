@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports System.Collections.Specialized
 Imports it.zenvozo.base
 
 ''' <summary>
@@ -11,6 +12,7 @@ Public Class FrmUm
     Private blPon As BindingList(Of ClsGiunto)
     Private bsPon As New BindingSource
     Private _sortDirections As New Dictionary(Of String, Boolean)
+    Private pontiHandler As NotifyCollectionChangedEventHandler
 
     Public Sub New()
 
@@ -59,14 +61,19 @@ Public Class FrmUm
             GrdPon.DataSource = bsPon
             ' Any change to Ponti (add, import, delete) discards the current sort order and
             ' rebuilds the list in Ponti order, then recomputes the U values.
-            AddHandler parete.Ponti.CollectionChanged, Sub()
-                                                           blPon.RaiseListChangedEvents = False
-                                                           blPon.Clear()
-                                                           parete.Ponti.ToList.ForEach(Sub(x) blPon.Add(x))
-                                                           blPon.RaiseListChangedEvents = True
-                                                           blPon.ResetBindings()
-                                                           Aggiorna()
-                                                       End Sub
+            pontiHandler = Sub()
+                               blPon.RaiseListChangedEvents = False
+                               blPon.Clear()
+                               parete.Ponti.ToList.ForEach(Sub(x) blPon.Add(x))
+                               blPon.RaiseListChangedEvents = True
+                               blPon.ResetBindings()
+                               _sortDirections.Clear()
+                               For Each c As DataGridViewColumn In GrdPon.Columns
+                                   c.HeaderCell.SortGlyphDirection = SortOrder.None
+                               Next
+                               Aggiorna()
+                           End Sub
+            AddHandler parete.Ponti.CollectionChanged, pontiHandler
 
             Aggiorna()
             TxtArea.Text = parete.Area.ToString("0.00")
@@ -108,6 +115,15 @@ Public Class FrmUm
 
     End Sub
 
+    Private Sub FrmUm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+
+        If pontiHandler IsNot Nothing AndAlso parete IsNot Nothing Then
+            RemoveHandler parete.Ponti.CollectionChanged, pontiHandler
+            pontiHandler = Nothing
+        End If
+
+    End Sub
+
     Private Sub BtnOK_Click(sender As Object, e As EventArgs) Handles BtnOK.Click
 
         DialogResult = DialogResult.OK
@@ -135,7 +151,7 @@ Public Class FrmUm
             ' SQLite database files begin with the text "SQLite". Any other file is opened as an
             ' Access MDB through OleDb.
             Using sr As New IO.StreamReader(ofdlg.FileName)
-                isSQLite = sr.ReadLine.StartsWith("SQLite")
+                isSQLite = If(sr.ReadLine, "").StartsWith("SQLite")
             End Using
 
             Dim conn As IDbConnection
