@@ -144,7 +144,9 @@ Public Class FrmVapOra
         e.Graphics.DrawString(tooltipText, e.Font, Brushes.Black, x, y)
 
         ' Width and height less 1 keep the right and bottom edges inside the bounds.
-        e.Graphics.DrawRectangle(New Drawing.Pen(tooltipColor) With {.Width = 5}, New Rectangle(0, 0, e.Bounds.Width - 1, e.Bounds.Height - 1))
+        Using framePen As New Drawing.Pen(tooltipColor) With {.Width = 5}
+            e.Graphics.DrawRectangle(framePen, New Rectangle(0, 0, e.Bounds.Width - 1, e.Bounds.Height - 1))
+        End Using
 
         e.DrawBorder()
     End Sub
