@@ -49,9 +49,10 @@ Public Class frmMuVar
             ReDim ur(.Rows.Count - 2)
             ReDim sd(.Rows.Count - 2)
             For i As Integer = 0 To ur.Length - 1
-                ur(i) = Val(it.zenvozo.base.ZenvozoUtil.VirgPunto(.Rows(i).Cells(0).Value.ToString))
-                sd(i) = Val(it.zenvozo.base.ZenvozoUtil.VirgPunto(.Rows(i).Cells(1).Value.ToString))
+                ur(i) = Val(it.zenvozo.base.ZenvozoUtil.VirgPunto(Convert.ToString(.Rows(i).Cells(0).Value)))
+                sd(i) = Val(it.zenvozo.base.ZenvozoUtil.VirgPunto(Convert.ToString(.Rows(i).Cells(1).Value)))
             Next
+            Array.Sort(ur, sd)
         End With
         Hide()
     End Sub
