@@ -7,10 +7,12 @@ Public Class frmSalva
     End Sub
 
     Private Sub BtnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+        bFin = True
         Me.Close()
     End Sub
 
     Private Sub BtnAnnulla_Click(sender As Object, e As EventArgs) Handles btnAnnulla.Click
+        bFin = False
         Me.Close()
     End Sub
 
