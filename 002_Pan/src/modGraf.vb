@@ -57,6 +57,7 @@ Module modGraf
         g.Flush()
         pic.Image = bmp
         g.Dispose()
+        FontRound.Dispose()
     End Sub
     '*******************************************************************
     'Function GrafScala
@@ -145,6 +146,11 @@ Module modGraf
             ' when a slightly negative maximum in cases 5 to 7 rounds up to 0. Zero scale factors
             ' are returned and nothing is drawn. GrafSuPar then puts every point of the curve at
             ' the same pixel.
+            g.Dispose()
+            FontRound.Dispose()
+            If pic Is Nothing Then
+                bmp.Dispose()
+            End If
             Return {tMax, tMin, 0, 0}
         Else
             ' scaY is pixels per unit of the plotted quantity over the height between the 30 px
@@ -198,7 +204,9 @@ Module modGraf
         ' the left border to node Nx. It uses the scale array from GrafScala, called with the same
         ' tipoGraf, and chooses between file and PictureBox the same way.
         If pic Is Nothing Then
-            bmp = Image.FromFile(sFileIn)
+            Using imgFile As Image = Image.FromFile(sFileIn)
+                bmp = New Bitmap(imgFile)
+            End Using
         Else
             bmp = pic.Image
         End If
@@ -297,6 +305,9 @@ Module modGraf
             End If
 
             g.Dispose()
+            If pic Is Nothing Then
+                bmp.Dispose()
+            End If
         End If
     End Sub
     ''' <summary>
@@ -476,6 +487,7 @@ Module modGraf
             'Salvo il grafico
             pic.Image = bmp
             g.Dispose()
+            FontRound.Dispose()
         End If
     End Sub
 
@@ -519,6 +531,7 @@ Module modGraf
         g.Flush()
         pic.Image = bmp
         g.Dispose()
+        FontRound.Dispose()
 
     End Sub
 
@@ -658,7 +671,7 @@ Module modGraf
             Case 0
                 ' With bAnni = 1 the quantity name goes into a title, because the series are named
                 ' by year.
-                If bAnni = 1 Then
+                If bAnni = 1 AndAlso ef.TipoClima = 1 Then
                     cht.Titles.Add("Temperatura [°C]")
                 Else
                     cht.Series.Add("Temperatura [°C]")
@@ -718,7 +731,7 @@ Module modGraf
                     Next i
                 End If
             Case 1
-                If bAnni = 1 Then
+                If bAnni = 1 AndAlso ef.TipoClima = 1 Then
                     cht.Titles.Add("Flusso [W/m²]")
                 Else
                     cht.Series.Add("Flusso [W/m²]")
@@ -771,7 +784,7 @@ Module modGraf
                     Next i
                 End If
             Case 2
-                If bAnni = 1 Then
+                If bAnni = 1 AndAlso ef.TipoClima = 1 Then
                     cht.Titles.Add("Trasmittanza [W/m²K]")
                 Else
                     cht.Series.Add("Trasmittanza [W/m²K]")
@@ -1101,6 +1114,13 @@ Module modGraf
         ' tempMax stays 0 when every TsupEst is below 0. The sub then returns before drawing,
         ' leaving pic and the file as they were.
         If tempMax = 0 Then
+            g.Dispose()
+            bmp.Dispose()
+            PenAss.Dispose()
+            RedPen.Dispose()
+            GreenPen.Dispose()
+            Brush.Dispose()
+            font.Dispose()
             Exit Sub
         End If
         Dim scaleH, scaleV, scaleT As Single
@@ -1485,6 +1505,7 @@ Module modGraf
         g.DrawString("Spessore [cm]", FontRound, Brushes.Black, bordleft, scritTitolo, StringFormat.GenericDefault)  ' Scrive sotto lo spessore sinistra
         g.DrawString("Spessore [cm]", FontRound, Brushes.Black, Spco, scritTitolo, StringFormat.GenericDefault)  ' scrive sotto lo spess. del secondo grafico
 
+        FontRound.Dispose()
         FontRound = New Font("MS Sans Serif", FontSize, FontStyle.Bold)
         g.DrawString("Pressione di saturazione [Pa]", FontRound, Brushes.Green, Spco, 0, StringFormat.GenericDefault)
         drawPen.Color = Color.Black
@@ -1492,6 +1513,7 @@ Module modGraf
         g.DrawString("Temperatura [°C]", FontRound, Brushes.Black, bordleft, bordtop - FontRound.Height - 5, StringFormat.GenericDefault)
         g.DrawString("Pressione nell'interfaccia [Pa]", FontRound, Brushes.Black, Spco, FontRound.Height, StringFormat.GenericDefault)
         g.DrawString("Umidità relativa [%]", FontRound, Brushes.Red, Spco, 2 * FontRound.Height, StringFormat.GenericDefault)
+        FontRound.Dispose()
         FontRound = New Font("MS Sans Serif", FontSize, FontStyle.Regular)
 
         If Index > 0 Then
@@ -1518,6 +1540,7 @@ Module modGraf
                 g.DrawString(((i * 100) / 5).ToString & "%", FontRound, Brushes.Red, Spta, deltaxTMp, format)
             Next i
             ' Curves are drawn 3 px wide; the frames below go back to 1 px.
+            drawPen.Dispose()
             drawPen = New Pen(Color.Black, 3)  ' Linea di grafica 3 pixel
 
             Dim intPrec As ClsInterfaccia
