@@ -44,6 +44,7 @@ Public Class ProgettoFileTests
         Dim pr = ProgettoProva(True)
         pr.Pareti(1).Ponti.Add(New ClsGiunto With {.Psi = 0.15, .Lungh0 = 3})
         pr.Pareti(1).Sostenib.GWP = 1 : pr.Pareti(1).Sostenib.Ti = 18
+        pr.Pareti(1).Sostenib.IndCombust = 0 : pr.Pareti(1).CondEsterne.BclimaAnno = 1
         Dim f = FilePan()
         Using t = ChiudiMessaggi()
             modIO.sFile = f
@@ -59,6 +60,13 @@ Public Class ProgettoFileTests
         Assert.Equal(-1, pr2.Clima.IndNorma)
         Assert.Equal(0.15, pr2.Pareti(1).Ponti.Single.Psi, 6)
         Assert.Equal(18, pr2.Pareti(1).Sostenib.Ti, 6)
+        ' Fuel and hourly year come back with their effects: CO2 factor and 8760 steps.
+        Assert.Equal(8760, pr2.Pareti(1).CondEsterne.NrStep)
+        With pr2.Pareti(1).Sostenib
+            .GiorniRisc = 180 : .U = 0.5 : .DeltaR = 1
+            Assert.True(.RispEnergia > 0)
+            Assert.Equal(199.8 * .RispEnergia / 1000, .RispCO2, 6)
+        End With
         Assert.Equal(pr.CondInt.IndClass, pr2.CondInt.IndClass)
         Assert.Equal(pr.Pareti.Select(Function(p) p.Descr), pr2.Pareti.Select(Function(p) p.Descr))
         For i = 0 To 1
