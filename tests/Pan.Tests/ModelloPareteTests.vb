@@ -98,6 +98,12 @@ Public Class ModelloPareteTests
         modPan.Prog.ApriClima(False)
         p.Vap.CalcCond()
         Assert.True(p.Vap.interfacce(1).MaMax > 0.5)
+        ' Con Sd variabile (μ = -1) ogni fetta dello strato ne porta la sua parte.
+        With p.materiali(1)
+            .Mu = -1 : .CarDina.Sd.X = {0, 100} : .CarDina.Sd.Vx = {0.16, 0.16}
+        End With
+        p.Vap.CalcCond()
+        Assert.Equal(0.16, p.Vap.interfacce.Where(Function(i) i.indMat = 2).Sum(Function(i) i.Sd), 6)
     End Sub
 
     <Fact>
