@@ -74,13 +74,13 @@ Public Class ClsGlaserOra
         Dim Vel As Double
         Dim VelMin As Double
         Dim mTIni As Double
-        Dim mPvIni As Double
+        Dim mTempInt As Double
         Dim Pvi As Double
         Dim dm As Double
         Dim nInterf As Integer
 
         mTIni = Clima.TeOra(Index)
-        mPvIni = condInt.Temp(Clima.TeOra(Index), bRisc)
+        mTempInt = condInt.Temp(Clima.TeOra(Index), bRisc)
         ' The outdoor temperature is raised by absorbed radiation times the external surface
         ' resistance, scaled by bRad.
         mTIni += Clima.bRad * Parete.SupEst.Alpha * Clima.RadOra(Index) * Parete.Rse
@@ -90,12 +90,12 @@ Public Class ClsGlaserOra
         ' Temperatures change linearly with cumulative resistance. Each interface adds Res times U
         ' times the difference between the condInt.Temp value and the surface-corrected outdoor
         ' temperature.
-        prInterf(Index) = mTIni + (interfacce(0).Res * (mPvIni - mTIni)) * Parete.U
+        prInterf(Index) = mTIni + (interfacce(0).Res * (mTempInt - mTIni)) * Parete.U
         prInterf.Press(Index) = Clima.PressOra(Index)
 
         For inT = 2 To interfacce.Count
             prInterf = interfacce(inT - 1)
-            prInterf(Index) = interfacce(inT - 2)(Index) + (interfacce(inT - 1).Res * (mPvIni - mTIni)) * Parete.U
+            prInterf(Index) = interfacce(inT - 2)(Index) + (interfacce(inT - 1).Res * (mTempInt - mTIni)) * Parete.U
         Next
         'Profilo delle temperature
         inT = 1
