@@ -112,13 +112,7 @@ Public Class ClsCondEsterne
         Loop
         Rs.Close()
         ' Numero step
-        If mBclimaUte = 1 Then
-            mNrStep = mNrStepUte
-        ElseIf mBclimaAnno = 1 Then
-            mNrStep = 8760
-        Else
-            mNrStep = 24
-        End If
+        CalcNrStep()
     End Sub
     Public Sub Apri(cnn As SQLiteConnection, IDpar As Integer)
         Dim Rs As SQLiteDataReader
@@ -181,13 +175,7 @@ Public Class ClsCondEsterne
         Loop
         Rs.Close()
         ' Numero step
-        If mBclimaUte = 1 Then
-            mNrStep = mNrStepUte
-        ElseIf mBclimaAnno = 1 Then
-            mNrStep = 8760
-        Else
-            mNrStep = 24
-        End If
+        CalcNrStep()
     End Sub
     ''' <summary>
     ''' Only inserts. Any rows already stored for IDpar are left as they are.
@@ -249,15 +237,18 @@ Public Class ClsCondEsterne
             ReDim Preserve mTaeMis(mNrStepUte)
             ReDim Preserve mImis(mNrStepUte)
             ReDim Preserve mTseMis(mNrStepUte)
-            If mBclimaUte = 1 Then
-                mNrStep = mNrStepUte
-            ElseIf mBclimaAnno = 1 Then
-                mNrStep = 8760
-            Else
-                mNrStep = 24
-            End If
+            CalcNrStep()
         End Set
     End Property
+    Private Sub CalcNrStep()
+        If mBclimaUte = 1 Then
+            mNrStep = mNrStepUte
+        ElseIf mBclimaAnno = 1 Then
+            mNrStep = 8760
+        Else
+            mNrStep = 24
+        End If
+    End Sub
     ''' <summary>
     ''' Default property: obj(i) reads TaeMis(i).
     ''' </summary>
