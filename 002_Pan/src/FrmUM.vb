@@ -1,5 +1,4 @@
 Imports System.ComponentModel
-Imports System.Collections.Specialized
 Imports it.zenvozo.base
 
 ''' <summary>
@@ -12,7 +11,7 @@ Public Class FrmUm
     Private blPon As BindingList(Of ClsGiunto)
     Private bsPon As New BindingSource
     Private _sortDirections As New Dictionary(Of String, Boolean)
-    Private pontiHandler As NotifyCollectionChangedEventHandler
+    Private pontiHandler As Specialized.NotifyCollectionChangedEventHandler
 
     Public Sub New()
 
