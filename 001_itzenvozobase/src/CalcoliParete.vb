@@ -62,7 +62,7 @@ Friend Module CalcoliParete
                         If IntDebVent(resS, resSest, mC, orient) Then r.Bvent = jj
                         If r.Bvent = jj Then
                             r.Res = mC.resDebVent
-                            r.ResEst = mC.resDebVent
+                            r.ResEst = mC.resDebVentEst
                         ElseIf r.Bvent < jj Then
                             r.Res += mC.resDebVent - mC.Res
                             r.ResEst += mC.resDebVentEst - mC.ResEst

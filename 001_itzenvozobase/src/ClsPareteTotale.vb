@@ -398,7 +398,7 @@ Public Class ClsPareteTotale
                 Dim cont As ClsTerra = condSup.controTerra
                 cont.Muri(0).Spess = 0
                 cont.Muri(0).U = 0
-                cont.PavSosp.U = 0
+                cont.Pavimento.U = 0
                 cont.PavSosp.U = 0
             End If
             condSup.Orient = value

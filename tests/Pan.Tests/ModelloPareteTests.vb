@@ -51,6 +51,27 @@ Public Class ModelloPareteTests
     End Sub
 
     <Fact>
+    Public Sub PareteTotale_intercapedine_debole_e_controterra()
+        ' Dietro 5 cm di isolante l'intercapedine debolmente ventilata (1000 mm²/m) dà il totale
+        ' fin lì; d'estate vale il suo totale estivo.
+        Dim p As New ClsPareteTotale(Nothing)
+        p.condSup.controTerra.Muri.Add(New ClsElemTerra)
+        p.materiali.Add(Mat("ISO", 0.05, 0.035, 30, 1400))
+        p.materiali.Add(New ClsMateriale With {.cat = "INA", .Spess = 0.05, .Rho = 1.2, .C = 1000, .Mu = 1, .Vent = 1, .areaVent = 1000})
+        p.materiali.Add(Mat("LAT", 0.08, 0.5, 1600, 840))
+        p.Orient = 1
+        p.BsupE = 4
+        Assert.Equal(2, p.Bvent)
+        Assert.Equal(1 / (p.materiali(1).resDebVentEst + 0.16), p.Uest, 9)
+        ' Controterra: il pavimento (orient 0) che diventa parete interrata non lascia la sua U al pavimento.
+        p.Orient = 0
+        p.BsupE = 2
+        Assert.Equal(p.U, p.condSup.controTerra.Pavimento.U, 9)
+        p.Orient = 1
+        Assert.Equal((0.0, p.U), (p.condSup.controTerra.Pavimento.U, p.condSup.controTerra.Muri(0).U))
+    End Sub
+
+    <Fact>
     Public Sub Pavimento_su_terreno()
         ' A 100 m², P 40 m: B' = 5; dt = 0,3 + 2/0,5 = 4,3 < B' -> U = 2·2/(5π+4,3)·ln(5π/4,3+1) = 0,3074
         Dim t As New ClsTerra
