@@ -180,8 +180,8 @@ Public Class FrmImportaExcel
 
    Private Sub TxtLatGr_Validated(sender As Object, e As EventArgs) Handles txtLatGr.Validated
       Prog.Clima.LatGr = txtLatGr.Text.Val
-      ' CInt rounds to the nearest integer with ties to even, so a stored 45.6 compares as 46.
-      If CInt(Prog.Clima.Lat) <> Prog.Clima.LatGr Then
+      ' Int keeps the whole degrees: 45° 40' (45.67) compares as 45, so only decimal degrees clear minutes and seconds.
+      If Int(Prog.Clima.Lat) <> Prog.Clima.LatGr Then
          Prog.Clima.LatMin = 0 : Prog.Clima.LatSec = 0
          txtLatPr.Text = "" : TxtLatSec.Text = ""
       End If
@@ -197,7 +197,7 @@ Public Class FrmImportaExcel
 
    Private Sub TxtLongGr_Validated(sender As Object, e As EventArgs) Handles txtLongGr.Validated
       Prog.Clima.LongGr = txtLongGr.Text.Val
-      If CInt(Prog.Clima.Longitudine) <> Prog.Clima.LongGr Then
+      If Int(Prog.Clima.Longitudine) <> Prog.Clima.LongGr Then
          Prog.Clima.LongMin = 0 : Prog.Clima.LongSec = 0
          txtLongPr.Text = "" : TxtLongSec.Text = ""
       End If

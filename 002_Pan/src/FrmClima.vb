@@ -90,12 +90,24 @@ Public Class FrmClima
         cboLoc.DataSource = tmp
         cboLoc.SelectedIndex = -1
         If bExists Then
-            cboLoc.SelectedValue = Prog.Clima.ID
+            cboLoc.SelectedIndex = IndiceLoc()
         Else
             cboLoc.SelectedIndex = -1
         End If
         AddHandler cboLoc.SelectedIndexChanged, AddressOf CboLoc_SelectedIndexChanged
     End Sub
+
+    ''' <summary>
+    ''' Row of the current climate's ID. When row 0 is blanked because the location is already
+    ''' listed, the listed row is taken, so the blank row is not selected in its place.
+    ''' </summary>
+    Private Function IndiceLoc() As Integer
+        Dim v As DataView = CType(cboLoc.DataSource, DataTable).DefaultView
+        For i = If(v(0)("nome").ToString = "" AndAlso Prog.Clima.Comune <> "", 1, 0) To v.Count - 1
+            If CInt(v(i)("IDloc")) = Prog.Clima.ID Then Return i
+        Next
+        Return -1
+    End Function
 
 
     Private Sub FrmClima_Activated(sender As Object, e As EventArgs) Handles Me.Activated
@@ -223,11 +235,11 @@ Public Class FrmClima
         lblTmeR.Text = Prog.Clima.TmeRisc.ToString("0.0")
     End Sub
 
-    Private Sub TxtCoordMin_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtLatPr.KeyPress, TxtLatSec.KeyPress, txtLongPr.KeyPress
+    Private Sub TxtCoordMin_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtLatPr.KeyPress, TxtLatSec.KeyPress, txtLongPr.KeyPress, TxtLongSec.KeyPress
         e.KeyChar = ZenvozoUtil.Interi(e.KeyChar)
     End Sub
 
-    Private Sub TxtCoordGr_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtLatGr.KeyPress, txtLongGr.KeyPress, TxtLongSec.KeyPress
+    Private Sub TxtCoordGr_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtLatGr.KeyPress, txtLongGr.KeyPress
         e.KeyChar = ZenvozoUtil.Reali(e.KeyChar)
     End Sub
 
@@ -239,9 +251,9 @@ Public Class FrmClima
         End If
 
         Prog.Clima.LatGr = ZenvozoUtil.Val(txtLatGr.Text)
-        ' CInt rounds to the nearest integer, so a latitude of 45.6 gives 46. When the degrees
-        ' differ from that, minutes and seconds are cleared.
-        If CInt(Prog.Clima.Lat) <> Prog.Clima.LatGr Then
+        ' Int keeps the whole degrees, so 45° 40' (45.67) gives 45. When the degrees differ from
+        ' that (decimal degrees), minutes and seconds are cleared.
+        If Int(Prog.Clima.Lat) <> Prog.Clima.LatGr Then
             Prog.Clima.LatMin = 0
             Prog.Clima.LatSec = 0
             txtLatPr.Text = ""
@@ -273,7 +285,7 @@ Public Class FrmClima
         End If
 
         Prog.Clima.LongGr = ZenvozoUtil.Val(txtLongGr.Text)
-        If CInt(Prog.Clima.Longitudine) <> Prog.Clima.LongGr Then
+        If Int(Prog.Clima.Longitudine) <> Prog.Clima.LongGr Then
             Prog.Clima.LongMin = 0
             Prog.Clima.LongSec = 0
             txtLongPr.Text = ""
@@ -365,7 +377,7 @@ Public Class FrmClima
         PnlLoc.Visible = True
         grpGG.Visible = False
         pnlNorma.Visible = False
-        cboLoc.SelectedValue = Prog.Clima.ID
+        cboLoc.SelectedIndex = IndiceLoc()
         ScriviCoord()
     End Sub
 
@@ -391,10 +403,10 @@ Public Class FrmClima
 
         If Prog.Clima.Importa() Then
             CaricaLocalita()
-            ' Resetting to -1 first guarantees that assigning SelectedValue raises
-            ' SelectedIndexChanged, even when the ID was already selected.
+            ' Resetting to -1 first guarantees that selecting the climate's row raises
+            ' SelectedIndexChanged, even when it was already selected.
             cboLoc.SelectedIndex = -1
-            cboLoc.SelectedValue = Prog.Clima.ID
+            cboLoc.SelectedIndex = IndiceLoc()
         End If
 
     End Sub

@@ -161,6 +161,26 @@ Public Class AlberoTests
         Assert.Equal(("NA", "NA - NAPOLI"), (modPan.Prog.Clima.SiglaRif, pag.cboProv2.Text))
     End Sub
 
+    ''' <summary>Clima utente già in archivio (Milano d'esempio): la pagina mostra la località elencata e i primi restano.</summary>
+    <Fact>
+    Public Sub ClimaUtenteDallArchivio()
+        modPan.Prog.CreaClima(False)
+        modPan.Prog.Clima.IndNorma = -1
+        modPan.Prog.Clima.ID = 1
+        Dim comune = modPan.Prog.Clima.Comune
+        Dim pag = DirectCast(Seleziona(frm.TrvProg.Nodes(0).Nodes("ndClimaEst")), FrmClima)
+        Assert.Equal((comune, ComboBoxStyle.DropDownList), (pag.cboLoc.Text, pag.cboLoc.DropDownStyle))
+        ' 45° 40', 9° 30' 5": riscrivere i gradi interi lascia primi e secondi; i secondi sono interi.
+        Dim metodo = Function(m As String) GetType(Control).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each t In {(pag.txtLatPr, "40"), (pag.txtLongPr, "30"), (pag.TxtLongSec, "5"), (pag.txtLatGr, "45"), (pag.txtLongGr, "9")}
+            t.Item1.Text = t.Item2
+            metodo("OnKeyUp").Invoke(t.Item1, {New KeyEventArgs(Keys.D0)})
+        Next
+        Dim punto As New KeyPressEventArgs("."c)
+        metodo("OnKeyPress").Invoke(pag.TxtLongSec, {punto})
+        Assert.Equal((comune, 40, 30, 5, ChrW(0)), (modPan.Prog.Clima.Comune, modPan.Prog.Clima.LatMin, modPan.Prog.Clima.LongMin, modPan.Prog.Clima.LongSec, punto.KeyChar))
+    End Sub
+
     <Fact>
     Public Sub DatiEdificioLimitiPerLIntervento()
         Dim pag = DirectCast(Seleziona(frm.TrvProg.Nodes(0).Nodes("ndEdificio")), FrmDatiEdif)

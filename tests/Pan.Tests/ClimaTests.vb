@@ -99,8 +99,14 @@ Public Class ArchivioClimaTests
                 frm.GrdDati.Rows(r.Item1).Cells(2).Value = r.Item2
             Next
             frm.NrRigaIni.Value = 2
+            ' 45° 40' 10", 9° 30': lasciare i gradi senza cambiarli non cancella primi e secondi.
+            For Each t In {(frm.txtLatGr, "45"), (frm.txtLatPr, "40"), (frm.TxtLatSec, "10"), (frm.txtLongGr, "9"), (frm.txtLongPr, "30"), (frm.txtLatGr, "45"), (frm.txtLongGr, "9")}
+                t.Item1.Text = t.Item2
+                GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t.Item1, {EventArgs.Empty})
+            Next
             frm.BtnImporta.PerformClick()
         End Using
+        Assert.Equal((40, 10, 30), (ZenvozoIO.Prog.Clima.LatMin, ZenvozoIO.Prog.Clima.LatSec, ZenvozoIO.Prog.Clima.LongMin))
         Dim l As New ClsClima With {.IndNorma = -1}
         l.ID = ZenvozoIO.Prog.Clima.ID
         Assert.Equal("Prova Excel", l.Comune) : Assert.Equal(6, l.Te(3), 3) : Assert.Equal(If(conP, 800, 0.7 * PressSat(6)), l.Press(3), 3)
