@@ -291,12 +291,10 @@ Public Class ClsCondSup
         mTipoAmbNrisc = CInt(DR("tipoAmbNrisc")) : Btr = CDbl(DR("btr"))
     End Sub
 
-    Public Sub Salva(cnn As OleDbConnection, IDpar As Integer)
-        Using cmd As New OleDbCommand("INSERT INTO condSup (IDpar, " & Campi & ") VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", cnn)
-            For Each v As Object In New Object() {IDpar, BsupI, BsupE, Orient, TipoCalcSup, IndClass, Tint, PhiI, G, Vol,
-                RicAria, RicAria0, RicAria1, Nconst, bDefault, mTipoAmbNrisc, Btr}
-                cmd.Parameters.AddWithValue("?", v)
-            Next
+    Public Sub Salva(cnn As IDbConnection, IDpar As Integer)
+        Using cmd = Comando(cnn, "INSERT INTO condSup (IDpar, " & Campi & ") VALUES (@IDpar, @" & Campi.Replace(", ", ", @") & ")",
+                            IDpar, BsupI, BsupE, Orient, TipoCalcSup, IndClass, Tint, PhiI, G, Vol,
+                            RicAria, RicAria0, RicAria1, Nconst, bDefault, mTipoAmbNrisc, Btr)
             cmd.ExecuteNonQuery()
         End Using
     End Sub

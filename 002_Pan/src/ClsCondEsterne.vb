@@ -180,10 +180,10 @@ Public Class ClsCondEsterne
     ''' <summary>
     ''' Only inserts. Any rows already stored for IDpar are left as they are.
     ''' </summary>
-    Public Sub Salva(cnn As OleDbConnection, IDpar As Integer)
+    Public Sub Salva(cnn As IDbConnection, IDpar As Integer)
         ' Attenzione Bclimaanno = 0 correzione temperatura form valori mensili
-        Dim dbCom As OleDbCommand = New OleDbCommand("", cnn)
-        Dim dbPars As OleDbParameterCollection
+        Dim dbCom As IDbCommand = cnn.CreateCommand
+        Dim dbPars As Object 'OleDb or SQLite parameters, both with AddWithValue
         dbCom.CommandText = "INSERT INTO condEsterne (IDpar, BclimaUte, BcalcAlpha, " &
             " BcalcEps, BcalcRse, BclimaAnno, Vv, BTskyMis, Tsky, BPhiSky) " &
             "VALUES (@IDpar, @BclimaUte, @BcalcAlpha, @BcalcEps, @BcalcRse, " &

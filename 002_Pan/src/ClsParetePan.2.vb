@@ -1084,5 +1084,12 @@ Public Class ClsParetePan
             End Try
         End Try
         cmd.Dispose()
+        ' Insulation flag and the conditions that Apri reads back; rows of an overwritten structure are replaced.
+        Using cmdCond = Comando(cnn, $"UPDATE {tabella} SET bIso=@bIso WHERE ID=@ID AND IDpar=@IDpar; DELETE FROM condSup WHERE IDpar=@IDpar; " &
+                                "DELETE FROM condEsterne WHERE IDpar=@IDpar; DELETE FROM condEstMis WHERE IDpar=@IDpar", BIso, ID, IDpar)
+            cmdCond.ExecuteNonQuery()
+        End Using
+        CondSup.Salva(cnn, IDpar)
+        CondEsterne.Salva(cnn, IDpar)
     End Sub
 End Class

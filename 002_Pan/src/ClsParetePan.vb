@@ -1132,5 +1132,12 @@ Public Class ClsParetePan
             End Try
         End Try
         End Using
+        ' Insulation flag and the conditions that Apri reads back; rows of an overwritten structure are replaced.
+        Using cmd = Comando(cnn, $"UPDATE {tabella} SET bIso=@bIso WHERE ID=@ID AND IDpar=@IDpar; DELETE FROM condSup WHERE IDpar=@IDpar; " &
+                            "DELETE FROM condEsterne WHERE IDpar=@IDpar; DELETE FROM condEstMis WHERE IDpar=@IDpar", BIso, ID, IDpar)
+            cmd.ExecuteNonQuery()
+        End Using
+        CondSup.Salva(cnn, IDpar)
+        CondEsterne.Salva(cnn, IDpar)
     End Sub
 End Class

@@ -71,7 +71,9 @@ Public Class ArchiviTests
         Dim frm = Global.Pan.My.MyProject.Forms.FrmMainPan
         Using t = Rispondi(AddressOf Messaggi)
             frm.Show()
-            Global.Pan.My.MyProject.Forms.FrmPareti.Aggiungi(Parete("Parete archiviata", 0.1))
+            Dim par = Parete("Parete archiviata", 0.1)
+            par.BIso = True : par.CondSup.Tint = 18 : par.CondEsterne.Vvent = 2.5
+            Global.Pan.My.MyProject.Forms.FrmPareti.Aggiungi(par)
             frm.TrvProg.SelectedNode = frm.TrvProg.Nodes(0).Nodes("ndPareti").Nodes(0)
             frm.SalvaInArchivioToolStripMenuItem.PerformClick()
         End Using
@@ -93,6 +95,7 @@ Public Class ArchiviTests
         Dim a = modPan.Prog.Pareti(0), b = modPan.Prog.Pareti(2)
         Assert.Equal(a.materiali.Select(Function(m) (m.Descr, m.Spess, m.Lambda, m.Rho)), b.materiali.Select(Function(m) (m.Descr, m.Spess, m.Lambda, m.Rho)))
         Assert.Equal(a.U, b.U, 6)
+        Assert.Equal((True, 18.0, 2.5), (b.BIso, b.CondSup.Tint, b.CondEsterne.Vvent))
         Using t = Rispondi(AddressOf Messaggi)
             frm.Close()
         End Using
